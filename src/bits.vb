@@ -347,7 +347,7 @@ failed:
 
     End Function
 
-    Public Function dlookup(ByVal valin As String, ByVal tabnamein As String, ByVal wherein As String) As String
+    Public Function dlookup(ByVal valin As String, ByVal tabnamein As String, Optional ByVal wherein As String = Nothing) As String
 
         Dim sqlstr As String = "SELECT [" & valin & "] from [" & tabnamein & "]"
         Dim dbcommand As Object
@@ -994,6 +994,45 @@ noport:
                 openforms(i).poplang()
             End If
         Next
+
+    End Function
+
+    ''' <summary>
+    ''' Fills Tools > Language with one item per language, each handled by outerwin.changelang,
+    ''' then the item that opens the translation screen. False when the languages cannot be read.
+    ''' </summary>
+    Public Function poplangout() As Boolean
+
+        Dim dbcommand As New OleDb.OleDbCommand("SELECT [language] from [languages] order by [languageid]", dbconn)
+        dbcommand.CommandType = CommandType.TableDirect
+
+        Dim dbadapter As New OleDb.OleDbDataAdapter
+        Dim dbtable As New DataTable
+
+        dbadapter.SelectCommand = dbcommand
+        Try
+            dbadapter.Fill(dbtable)
+        Catch errmsg As OleDb.OleDbException
+            MessageBox.Show("An error occured reading the languages, the raw error message follows:" & vbCrLf & vbCrLf & errmsg.Message, "Error")
+            dbadapter.Dispose()
+            dbtable.Dispose()
+            Return False
+        End Try
+
+        With outerwin.LanguageToolStripMenuItem.DropDownItems
+            .Clear()
+            For Each dbread As DataRow In dbtable.Rows
+                If Not IsDBNull(dbread.Item(0)) Then
+                    .Add(dbread.Item(0), Nothing, AddressOf outerwin.changelang)
+                End If
+            Next
+            .Add("&Add/Edit Language(s)", Nothing, AddressOf outerwin.changelang)
+        End With
+
+        dbcommand.Dispose()
+        dbadapter.Dispose()
+        dbtable.Dispose()
+        Return True
 
     End Function
 

@@ -345,7 +345,7 @@ Public Class front
         isdirty = False
     End Sub
 
-    Private Sub firstname_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub firstname_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles firstname.TextChanged, surname.TextChanged, title.TextChanged, addr1.TextChanged, addr2.TextChanged, addr3.TextChanged, addr4.TextChanged, addr5.TextChanged, postcode.TextChanged, patientno.TextChanged, sex.SelectedIndexChanged, dob.ValueChanged
         If ignoreme = 1 Then
             'do nothing
         Else

@@ -32,6 +32,8 @@ Partial Class outerwin
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
         Me.LanguageToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.NiCOdepTestToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.NiCOdepTestToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.SiteInformationToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.PrintAmbientReadingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ClearAmbientReadingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -108,7 +110,7 @@ Partial Class outerwin
         '
         'ToolStripMenuItem2
         '
-        Me.ToolStripMenuItem2.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.LanguageToolStripMenuItem, Me.SiteInformationToolStripMenuItem, Me.PrintAmbientReadingsToolStripMenuItem, Me.ClearAmbientReadingsToolStripMenuItem})
+        Me.ToolStripMenuItem2.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.LanguageToolStripMenuItem, Me.NiCOdepTestToolStripMenuItem, Me.NiCOdepTestToolStripMenuItem1, Me.SiteInformationToolStripMenuItem, Me.PrintAmbientReadingsToolStripMenuItem, Me.ClearAmbientReadingsToolStripMenuItem})
         Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
         Me.ToolStripMenuItem2.Size = New System.Drawing.Size(48, 20)
         Me.ToolStripMenuItem2.Text = "&Tools"
@@ -118,6 +120,18 @@ Partial Class outerwin
         Me.LanguageToolStripMenuItem.Name = "LanguageToolStripMenuItem"
         Me.LanguageToolStripMenuItem.Size = New System.Drawing.Size(269, 22)
         Me.LanguageToolStripMenuItem.Text = "&Language"
+        '
+        'NiCOdepTestToolStripMenuItem
+        '
+        Me.NiCOdepTestToolStripMenuItem.Name = "NiCOdepTestToolStripMenuItem"
+        Me.NiCOdepTestToolStripMenuItem.Size = New System.Drawing.Size(269, 22)
+        Me.NiCOdepTestToolStripMenuItem.Text = "&Fagerström Test"
+        '
+        'NiCOdepTestToolStripMenuItem1
+        '
+        Me.NiCOdepTestToolStripMenuItem1.Name = "NiCOdepTestToolStripMenuItem1"
+        Me.NiCOdepTestToolStripMenuItem1.Size = New System.Drawing.Size(269, 22)
+        Me.NiCOdepTestToolStripMenuItem1.Text = "&NiCOdep Test"
         '
         'SiteInformationToolStripMenuItem
         '
@@ -450,6 +464,8 @@ Partial Class outerwin
     Friend WithEvents MultilyzerToolToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LanguageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NiCOdepTestToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NiCOdepTestToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpIndexToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ManualToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -523,7 +523,7 @@ Public Class outerwin
 
     End Sub
 
-    Private Sub NiCOdepTestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NiCOdepTestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NiCOdepTestToolStripMenuItem.Click
 
         ff = New FormFreezer(Me, True)
 
@@ -661,7 +661,7 @@ Public Class outerwin
 
     End Sub
 
-    Private Sub NiCOdepTestToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NiCOdepTestToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NiCOdepTestToolStripMenuItem1.Click
 
         ff = New FormFreezer(Me, True)
 
