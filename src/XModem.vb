@@ -19,11 +19,11 @@ Namespace XModem
         End Sub
 
         ''' <summary>
-        ''' Sends count bytes of data, the last block padded with &amp;H1A. A block is sent again on NAK,
-        ''' on a "C" (the receiver never saw the first block) or when no reply comes. Returns count (&gt;0) when
-        ''' the EOT is acknowledged, else -1 cancelled by the receiver, -2 the receiver never asked
-        ''' (three read timeouts), -3 a block failed MAXRETRY times, -4 EOT not acknowledged, -5 the
-        ''' line was lost.
+        ''' Sends count bytes of data, the last block padded with &amp;H1A. A block is sent again on
+        ''' NAK, on a "C" (the receiver never saw the first block) or when no reply comes. Returns
+        ''' count (&gt;0) when the EOT is acknowledged, else -1 cancelled by the receiver, -2 the
+        ''' receiver never asked (three read timeouts), -3 a block failed MAXRETRY times, -4 EOT not
+        ''' acknowledged, -5 the line was lost.
         ''' </summary>
         Public Function XmodemTransmit(ByVal data() As Byte, ByVal count As Integer) As Integer
             Dim useCrc As Boolean, silences As Integer = 0, c As Integer
@@ -66,9 +66,9 @@ Namespace XModem
         ''' <summary>
         ''' Receives a transfer into data: "C" (CRC) is asked three times, then NAK (checksum), up to
         ''' MAXRETRY asks one read timeout apart. Bad or missing blocks are NAKed (after a second of
-        ''' quiet), a repeated block is ACKed and dropped. Returns the bytes received, padding included (&gt;0), else 0 an empty
-        ''' transfer, -1 cancelled by the sender, -2 no sender, -3 too many errors or a block out of
-        ''' sequence, -5 the line was lost.
+        ''' quiet), a repeated block is ACKed and dropped. Returns the bytes received, padding
+        ''' included (&gt;0), else 0 an empty transfer, -1 cancelled by the sender, -2 no sender, -3
+        ''' too many errors or a block out of sequence, -5 the line was lost.
         ''' </summary>
         Public Function XmodemReceive(ByRef data() As Byte) As Integer
             Dim got As New System.IO.MemoryStream, useCrc As Boolean = True, started As Boolean = False

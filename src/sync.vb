@@ -602,7 +602,7 @@ commerr0:
         Me.possports = getpossibles()
         ' The scan ends at the first port that opens, and a port that fails to open is passed
         ' over.
-        For i As Integer = 0 To Me.possports.Length - 1
+        For i As Integer = 0 To If(IsNothing(Me.possports), 0, Me.possports.Length) - 1
             If Not IsNothing(Me.possports(i)) Then
                 If Me.doit = 0 Then
                     If initialisecomm(possports(i), Me.SerialPort1, 1) = True Then

@@ -2,11 +2,12 @@
 ' initialisecomm (bits.vb), the designers of sync and outerwin, and the CdrvLibNet stand-in.
 ' COM<n> is a TCP connection to 127.0.0.1, port $TOXCO_COM<n>_PORT (environment variable; default
 ' 4000 + n), served by the device stand-in in stubs/device. Open fails with an IOException when
-' nothing listens there, as for an unplugged device. Baud rate, parity and the other line settings
-' are kept but change nothing. A type written in the program's source is bound ahead of the
-' framework's one of the same full name ("Global." keeps it out of the root namespace). The
-' framework's Parity, StopBits, Handshake and SerialData enums stay usable; the event arguments and
-' handler are redefined because the framework's arguments cannot be constructed.
+' nothing listens there, as for an unplugged device. Received bytes become readable after the time
+' they would take on the wire at BaudRate; parity and the other line settings are kept but change
+' nothing. A type written in the program's source is bound ahead of the framework's one of the same
+' full name ("Global." keeps it out of the root namespace). The framework's Parity, StopBits,
+' Handshake and SerialData enums stay usable; the event arguments and handler are redefined because
+' the framework's arguments cannot be constructed.
 Namespace Global.System.IO.Ports
     Public Delegate Sub SerialDataReceivedEventHandler(ByVal sender As Object, ByVal e As SerialDataReceivedEventArgs)
 
@@ -96,6 +97,8 @@ Namespace Global.System.IO.Ports
                 Catch
                     n = 0
                 End Try
+                ' Bytes become readable after their time on the wire (10 bits each at BaudRate).
+                If n > 0 Then System.Threading.Thread.Sleep(CInt(Math.Ceiling(n * 10000.0 / Math.Max(BaudRate, 300))))
                 SyncLock inbuf
                     If s IsNot sock Then Exit Sub
                     For i As Integer = 0 To n - 1
