@@ -340,7 +340,7 @@ Public Class front
         postcode.Text = ""
         patientno.Text = ""
         sex.SelectedIndex = -1
-        dob.Text = Now
+        dob.Value = Now
         ignoreme = 0
         isdirty = False
     End Sub
@@ -423,7 +423,7 @@ Public Class front
         If Not IsDBNull(thisrow.Item("addr5")) Then addr5.Text = thisrow.Item("addr5")
         If Not IsDBNull(thisrow.Item("postcode")) Then postcode.Text = thisrow.Item("postcode")
         If Not IsDBNull(thisrow.Item("sex")) Then sex.SelectedItem = thisrow.Item("sex")
-        If Not IsDBNull(thisrow.Item("dob")) Then dob.Text = thisrow.Item("dob")
+        If Not IsDBNull(thisrow.Item("dob")) Then dob.Value = thisrow.Item("dob")
         If Not IsDBNull(thisrow.Item("patientno")) Then patientno.Text = thisrow.Item("patientno")
         Button4.Visible = True
         Button6.Visible = True
