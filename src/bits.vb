@@ -209,7 +209,7 @@ failed:
         For i As Long = 1 To Len(filein)
             curchar = Mid(filein, i, 1)
             Select Case curchar
-                Case "\"
+                Case "\", "/"
                     retdata = Mid(filein, i + 1)
             End Select
         Next
