@@ -252,8 +252,13 @@ Namespace Global.Super2d3dGraphLibrary
                 g.Clear(System.Drawing.Color.White)
                 g.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.AntiAlias
                 Dim yLabelW As Single = g.MeasureString((-Math.Abs(yMax)).ToString("0.##"), font).Width + 4
-                Dim area As New System.Drawing.RectangleF(MarginLeft + yLabelW, MarginTop + font.Height \ 2,
-                    w - MarginLeft - MarginRight - yLabelW - 2, h - MarginTop - MarginBottom - font.Height * 1.5F - 4)
+                ' An axis title, even a blank one, takes a band of its font's height: left of the Y
+                ' values, below the X values. printresults writes its own labels into those bands.
+                Dim yTitleFont As System.Drawing.Font = If(YAxisTitleFont, font), xTitleFont As System.Drawing.Font = If(XAxisTitleFont, font)
+                Dim yTitleW As Single = If(String.IsNullOrEmpty(YAxisTitle), 0, yTitleFont.Height + 4)
+                Dim xTitleH As Single = If(String.IsNullOrEmpty(XAxisTitle), 0, xTitleFont.Height + 4)
+                Dim area As New System.Drawing.RectangleF(MarginLeft + yTitleW + yLabelW, MarginTop + font.Height \ 2,
+                    w - MarginLeft - MarginRight - yTitleW - yLabelW - 2, h - MarginTop - MarginBottom - font.Height * 1.5F - 4 - xTitleH)
                 If area.Width < 10 OrElse area.Height < 10 Then area = New System.Drawing.RectangleF(0, 0, w - 1, h - 1)
                 Dim px As Func(Of Double, Single) = Function(x As Double) As Single
                              If xMax = xMin Then Return area.Left + area.Width / 2
@@ -285,6 +290,18 @@ Namespace Global.Super2d3dGraphLibrary
                     End If
                 Next
                 axisPen.Dispose()
+                If xTitleH > 0 Then
+                    Dim sz As System.Drawing.SizeF = g.MeasureString(XAxisTitle, xTitleFont)
+                    g.DrawString(XAxisTitle, xTitleFont, System.Drawing.Brushes.Black, area.Left + (area.Width - sz.Width) / 2, area.Bottom + 3 + font.Height)
+                End If
+                If yTitleW > 0 Then
+                    Dim sz As System.Drawing.SizeF = g.MeasureString(YAxisTitle, yTitleFont)
+                    Dim st As System.Drawing.Drawing2D.GraphicsState = g.Save()
+                    g.TranslateTransform(MarginLeft, area.Top + (area.Height + sz.Width) / 2)
+                    g.RotateTransform(-90)
+                    g.DrawString(YAxisTitle, yTitleFont, System.Drawing.Brushes.Black, 0, 0)
+                    g.Restore(st)
+                End If
                 ' Series lines, one pen per series, cycling through SeriesLineStyle.
                 Dim defaults As System.Drawing.Color() = {System.Drawing.Color.Green, System.Drawing.Color.Orange, System.Drawing.Color.Red, System.Drawing.Color.Blue}
                 g.SetClip(System.Drawing.RectangleF.Inflate(area, 4, 4))
