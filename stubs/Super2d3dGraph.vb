@@ -256,7 +256,7 @@ Namespace Global.Super2d3dGraphLibrary
                 ' values, below the X values. printresults writes its own labels into those bands.
                 Dim yTitleFont As System.Drawing.Font = If(YAxisTitleFont, font), xTitleFont As System.Drawing.Font = If(XAxisTitleFont, font)
                 Dim yTitleW As Single = If(String.IsNullOrEmpty(YAxisTitle), 0, yTitleFont.Height + 4)
-                Dim xTitleH As Single = If(String.IsNullOrEmpty(XAxisTitle), 0, xTitleFont.Height + 4)
+                Dim xTitleH As Single = If(String.IsNullOrEmpty(XAxisTitle), 0, xTitleFont.Height + 8)
                 Dim area As New System.Drawing.RectangleF(MarginLeft + yTitleW + yLabelW, MarginTop + font.Height \ 2,
                     w - MarginLeft - MarginRight - yTitleW - yLabelW - 2, h - MarginTop - MarginBottom - font.Height * 1.5F - 4 - xTitleH)
                 If area.Width < 10 OrElse area.Height < 10 Then area = New System.Drawing.RectangleF(0, 0, w - 1, h - 1)
