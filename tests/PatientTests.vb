@@ -218,7 +218,7 @@ Public Class PatientTests
             IO.File.Delete(rep)
             IO.File.Delete(logo)
             ' libgdiplus wrote the chart under the literal name "...\chart.bmp", which managed calls map away.
-            Process.Start("rm", "-f """ & Application.StartupPath & "\chart.bmp""").WaitForExit()
+            Diagnostics.Process.Start("rm", "-f """ & Application.StartupPath & "\chart.bmp""").WaitForExit()
         End Try
     End Sub
 
@@ -263,7 +263,7 @@ Public Class PatientTests
         ' An lp on PATH that keeps its arguments and the file it is given, and exits with LP_EXIT.
         IO.File.WriteAllText(dir & "/lp", "#!/bin/sh" & vbLf & "cd """ & dir & """ && echo ""$@"" > lp-args" & vbLf &
                              "for a in ""$@""; do f=""$a""; done; cp ""$f"" printed.pdf" & vbLf & "exit ${LP_EXIT:-0}" & vbLf)
-        Process.Start("chmod", "+x """ & dir & "/lp""").WaitForExit()
+        Diagnostics.Process.Start("chmod", "+x """ & dir & "/lp""").WaitForExit()
         Dim path = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", dir & ":" & path)
         ' What a print gives: the message it showed, else the pages lp was handed.
