@@ -340,7 +340,7 @@ Public Class front
         postcode.Text = ""
         patientno.Text = ""
         sex.SelectedIndex = -1
-        dob.Text = Now
+        dob.Value = Now
         ignoreme = 0
         isdirty = False
     End Sub

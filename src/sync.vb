@@ -1007,8 +1007,8 @@ commerr:
                 End If
             Next
         End If
-        ' The grid is hidden while rebinding, and resetlist shows it again once the columns are
-        ' set.
+        ' The grid is hidden while rebinding, and resetlist shows it again before it sets the
+        ' columns: under Mono the grid's first showing binds it afresh and drops their settings.
         Me.datain.Visible = False
         Me.datain.DataSource = tempread
         resetlist()
@@ -1019,6 +1019,7 @@ commerr:
 
     Sub resetlist()
 
+        Me.datain.Visible = True
         Me.datain.AllowUserToAddRows = False
         'resize column 1
         With Me.datain.Columns(0)
@@ -1143,8 +1144,6 @@ commerr:
             .MinimumWidth = 100
         End With
 
-        Me.datain.Visible = True
-
         'Add the combo box
         For i As Integer = 0 To Me.datain.Rows.Count - 1
             Dim dvc As New DataGridViewComboBoxCell
@@ -1169,6 +1168,8 @@ commerr:
             Else
                 Me.datain.Rows(i).Cells(5) = dvcb
             End If
+            ' Mono's Cells(5) = inserts the new cell, so the one it pushed to 6 goes.
+            If Me.datain.Rows(i).Cells.Count > Me.datain.ColumnCount Then Me.datain.Rows(i).Cells.RemoveAt(6)
 
         Next
         Me.datain.Refresh()
@@ -1220,6 +1221,8 @@ commerr:
                 If addform.DialogResult = Windows.Forms.DialogResult.OK Then
                     'repopulate the combo box
                     Dim sendid As Long = addform.patientid.Text
+                    ' The edit ends first: Mono would commit it later to the replaced cell's column.
+                    Me.datain.EndEdit()
                     For i As Integer = 0 To Me.datain.Rows.Count - 1
                         Dim tempsave As Object = Me.datain.Rows(i).Cells(5).Value
                         Dim comboitem As New DataGridViewComboBoxCell
@@ -1228,6 +1231,7 @@ commerr:
                         ' keeps its choice; ambient rows keep their fixed list.
                         If CLng(Me.datain.Rows(i).Cells(4).Value) <> 2 Then
                             Me.datain.Rows(i).Cells(5) = comboitem
+                            If Me.datain.Rows(i).Cells.Count > Me.datain.ColumnCount Then Me.datain.Rows(i).Cells.RemoveAt(6)
                             Me.datain.Rows(i).Cells(5).Value = tempsave
                         End If
                     Next
