@@ -9,7 +9,6 @@ Namespace Global.WCSC.Commdrv
             Success = 0
             COMMSTAT_SUCCESS = 0
             Failure = -1
-            COMMSTAT_FAILURE = -1
         End Enum
 
         Public Enum FileXferProt
@@ -60,7 +59,7 @@ Namespace Global.WCSC.Commdrv
         ''' third argument is accepted and not used.
         ''' </summary>
         Public Function ReceiveFiles(ByVal protocol As FileXferProt, ByVal fileName As String, ByVal flag As Boolean) As CommStatus
-            If port Is Nothing OrElse protocol <> FileXferProt.XModem Then Return CommStatus.Failure
+            If port Is Nothing Then Return CommStatus.Failure
             port.ReadTimeout = 3000 : port.WriteTimeout = 1500
             Dim data() As Byte = Nothing
             If New Global.Elvavik.XModem.XModem(port).XmodemReceive(data) <= 0 Then Return CommStatus.Failure

@@ -74,25 +74,23 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbParameter
-        Public ParameterName As String
-        Public OleDbType As OleDbType = OleDbType.VarWChar
         Public Property Value As Object
     End Class
 
     ''' <summary>
-    ''' Jet binds ? placeholders by position, so the names are kept but never used.
+    ''' Jet binds ? placeholders by position, so the names and types are not kept.
     ''' </summary>
     Public Class OleDbParameterCollection
         Inherits System.Collections.ObjectModel.Collection(Of OleDbParameter)
 
         Public Overloads Function Add(ByVal name As String, ByVal type As OleDbType) As OleDbParameter
-            Dim p As New OleDbParameter With {.ParameterName = name, .OleDbType = type}
+            Dim p As New OleDbParameter
             Add(p)
             Return p
         End Function
 
         Public Function AddWithValue(ByVal name As String, ByVal value As Object) As OleDbParameter
-            Dim p As New OleDbParameter With {.ParameterName = name, .Value = value}
+            Dim p As New OleDbParameter With {.Value = value}
             Add(p)
             Return p
         End Function
@@ -103,15 +101,10 @@ Namespace Global.System.Data.OleDb
     ''' is.
     ''' </summary>
     Public Class OleDbCommand
-        Implements IDisposable
-
         Public Property CommandText As String
         Public Property Connection As OleDbConnection
         Public Property CommandType As CommandType = CommandType.Text
         Public ReadOnly Property Parameters As New OleDbParameterCollection
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(ByVal sql As String, ByVal conn As OleDbConnection)
             CommandText = sql
@@ -131,8 +124,7 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ''' <summary>
-        ''' Dates go in as 'yyyy-MM-dd HH:mm:ss' text, the form the program's own SQL writes, and
-        ''' Booleans as Jet's -1 and 0.
+        ''' Dates go in as 'yyyy-MM-dd HH:mm:ss' text, the form the program's own SQL writes.
         ''' </summary>
         Friend Function ToSqlite() As Mono.Data.Sqlite.SqliteCommand
             If Connection Is Nothing OrElse Connection.State <> ConnectionState.Open Then Throw New OleDbException("The connection is not open.")
@@ -140,23 +132,17 @@ Namespace Global.System.Data.OleDb
             For Each p As OleDbParameter In Parameters
                 Dim v As Object = p.Value
                 If v Is Nothing Then v = DBNull.Value
-                If TypeOf v Is DateTime Then
-                    v = CDate(v).ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
-                ElseIf TypeOf v Is Boolean Then
-                    v = If(CBool(v), -1, 0)
-                End If
+                If TypeOf v Is DateTime Then v = CDate(v).ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
                 cmd.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter With {.Value = v})
             Next
             Return cmd
         End Function
 
-        Public Sub Dispose() Implements IDisposable.Dispose
+        Public Sub Dispose()
         End Sub
     End Class
 
     Public Class OleDbDataAdapter
-        Implements IDisposable
-
         Public Property SelectCommand As OleDbCommand
 
         Public Function Fill(ByVal dataSet As DataSet) As Integer
@@ -179,15 +165,15 @@ Namespace Global.System.Data.OleDb
             End Try
         End Function
 
-        Public Sub Dispose() Implements IDisposable.Dispose
+        Public Sub Dispose()
         End Sub
     End Class
 
     ''' <summary>
     ''' Rewrites the Jet SQL the program sends into SQLite SQL. Outside quoted text:
     ''' #MM/dd/yyyy HH:mm# dates become 'yyyy-MM-dd HH:mm:ss' text, "double-quoted" strings become
-    ''' 'single-quoted' ones, and a &amp; b becomes IFNULL(a,'') || IFNULL(b,''), since Jet's
-    ''' &amp; treats Null as empty text while SQLite's || gives NULL. [brackets] and ? stay.
+    ''' 'single-quoted' ones, and &amp; becomes ||, a [column] beside it IFNULL([column],''), since
+    ''' Jet's &amp; treats Null as empty text while SQLite's || gives NULL. ? stays.
     ''' </summary>
     Friend NotInheritable Class JetSql
 
@@ -210,16 +196,6 @@ Namespace Global.System.Data.OleDb
                     Case "["c, "#"c
                         Dim close As Integer = sql.IndexOf(If(c = "["c, "]"c, "#"c), i + 1)
                         j = If(close < 0, sql.Length, close + 1)
-                    Case Else
-                        If IsWordChar(c) Then
-                            While j < sql.Length AndAlso IsWordChar(sql(j))
-                                j += 1
-                            End While
-                        ElseIf Char.IsWhiteSpace(c) Then
-                            While j < sql.Length AndAlso Char.IsWhiteSpace(sql(j))
-                                j += 1
-                            End While
-                        End If
                 End Select
                 tokens.Add(sql.Substring(i, j - i))
                 i = j
@@ -234,48 +210,34 @@ Namespace Global.System.Data.OleDb
                 End If
             Next
 
-            Dim wrapped As New HashSet(Of Integer)
             For k As Integer = 0 To tokens.Count - 1
                 If tokens(k) = "&" Then
                     tokens(k) = "||"
-                    WrapNull(tokens, k, -1, wrapped)
-                    WrapNull(tokens, k, 1, wrapped)
+                    WrapNull(tokens, k, -1)
+                    WrapNull(tokens, k, 1)
                 End If
             Next
             Return String.Concat(tokens)
         End Function
 
-        Private Shared Function IsWordChar(ByVal c As Char) As Boolean
-            Return Char.IsLetterOrDigit(c) OrElse c = "_"c OrElse c = "."c
-        End Function
-
         ''' <summary>
         ''' Wraps the operand next to the &amp; at k (step -1 for the left, 1 for the right) when it
-        ''' is a single token: a column, a [column], a string or a number.
+        ''' is a [column].
         ''' </summary>
-        Private Shared Sub WrapNull(ByVal tokens As List(Of String), ByVal k As Integer, ByVal stepBy As Integer, ByVal wrapped As HashSet(Of Integer))
+        Private Shared Sub WrapNull(ByVal tokens As List(Of String), ByVal k As Integer, ByVal stepBy As Integer)
             Dim n As Integer = k + stepBy
             While n >= 0 AndAlso n < tokens.Count AndAlso tokens(n).Trim() = ""
                 n += stepBy
             End While
-            If n < 0 OrElse n >= tokens.Count OrElse wrapped.Contains(n) Then Return
-            Dim first As Char = tokens(n)(0)
-            If IsWordChar(first) OrElse first = "["c OrElse first = "'"c Then
-                tokens(n) = "IFNULL(" & tokens(n) & ",'')"
-                wrapped.Add(n)
-            End If
+            If n >= 0 AndAlso n < tokens.Count AndAlso tokens(n).StartsWith("[") Then tokens(n) = "IFNULL(" & tokens(n) & ",'')"
         End Sub
 
         ''' <summary>
-        ''' #01/31/2026 23:59# (month first, as Jet reads it) gives '2026-01-31 23:59:00'. The
-        ''' current culture is tried too, since Format(d, "MM/dd/yyyy") writes its date separator.
+        ''' #01/31/2026 23:59# (month first, as Jet reads it) gives '2026-01-31 23:59:00'.
         ''' </summary>
         Private Shared Function JetDate(ByVal token As String) As String
-            Dim text As String = token.Trim("#"c).Trim()
-            Dim formats() As String = {"M/d/yyyy H:mm:ss", "M/d/yyyy H:mm", "M/d/yyyy", "yyyy-M-d H:mm:ss", "yyyy-M-d H:mm", "yyyy-M-d"}
             Dim d As DateTime
-            If Not DateTime.TryParseExact(text, formats, System.Globalization.CultureInfo.InvariantCulture, System.Globalization.DateTimeStyles.AllowWhiteSpaces, d) AndAlso
-               Not DateTime.TryParseExact(text, formats, System.Globalization.CultureInfo.CurrentCulture, System.Globalization.DateTimeStyles.AllowWhiteSpaces, d) Then
+            If Not DateTime.TryParseExact(token.Trim("#"c), "MM/dd/yyyy HH:mm", System.Globalization.CultureInfo.InvariantCulture, System.Globalization.DateTimeStyles.None, d) Then
                 Throw New OleDbException("Syntax error in date in query expression '" & token & "'.")
             End If
             Return "'" & d.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"

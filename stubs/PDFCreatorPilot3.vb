@@ -1,6 +1,4 @@
 ' Stand-in for the COM type PDFCreatorPilot3Lib.PDFDocument3 (and its Tx* enums) that src/printbits.vb uses; it writes a real PDF through PDFsharp.
-Option Strict Off
-
 Namespace Global.PDFCreatorPilot3Lib
 
     Public Enum TxHorJust
@@ -56,8 +54,7 @@ Namespace Global.PDFCreatorPilot3Lib
 
         ''' <summary>Appends an A4 page and makes it current.</summary>
         Public Sub NewPage()
-            Dim p = doc.AddPage()
-            p.Size = PdfSharp.PageSize.A4
+            doc.AddPage()
             SetCurrentPage(doc.PageCount)
         End Sub
 
@@ -76,7 +73,7 @@ Namespace Global.PDFCreatorPilot3Lib
             cur = i
         End Sub
 
-        ''' <summary>Saves the document to FileName, opening it afterwards when AutoLaunch is set.</summary>
+        ''' <summary>Saves the document to FileName.</summary>
         Public Sub EndDoc()
             If gfx IsNot Nothing Then gfx.Dispose()
             gfx = Nothing
@@ -89,12 +86,6 @@ Namespace Global.PDFCreatorPilot3Lib
                 im.Dispose()
             Next
             images.Clear()
-            If AutoLaunch Then
-                Try
-                    Process.Start(FileName)
-                Catch
-                End Try
-            End If
         End Sub
 
         ' ---- lines, rectangles and fills ----
@@ -157,9 +148,8 @@ Namespace Global.PDFCreatorPilot3Lib
         ''' </summary>
         Public Sub PDFPAGE_UnicodeTextBox(ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double, ByVal text As String, ByVal hor As TxHorJust, ByVal vert As TxVertJust)
             If String.IsNullOrEmpty(text) Then Return
-            Dim f = CurrentFont()
             Dim w = Math.Abs(x2 - x1), left = Math.Min(x1, x2), top = Math.Min(y1, y2)
-            Dim lh = f.GetHeight()
+            Dim lh = font.GetHeight()
             ' Text wraps only in a box with room for two lines or more; a one-line box keeps it on one line.
             Dim wrap = Math.Abs(y2 - y1) >= 2 * lh
             Dim lines As New List(Of String)
@@ -167,7 +157,7 @@ Namespace Global.PDFCreatorPilot3Lib
                 Dim line = ""
                 For Each word In para.Split(" "c)
                     Dim tryLine = If(line = "", word, line & " " & word)
-                    If wrap AndAlso line <> "" AndAlso gfx.MeasureString(tryLine, f).Width > w Then
+                    If wrap AndAlso line <> "" AndAlso gfx.MeasureString(tryLine, font).Width > w Then
                         lines.Add(line)
                         line = word
                     Else
@@ -181,10 +171,10 @@ Namespace Global.PDFCreatorPilot3Lib
             Dim brush = New PdfSharp.Drawing.XSolidBrush(fillColor)
             For Each l In lines
                 Dim x = left
-                Dim lw = gfx.MeasureString(l, f).Width
+                Dim lw = gfx.MeasureString(l, font).Width
                 If hor = TxHorJust.txCenter Then x = left + (w - lw) / 2
                 If hor = TxHorJust.txRight Then x = left + w - lw
-                gfx.DrawString(l, f, brush, x, y, PdfSharp.Drawing.XStringFormats.TopLeft)
+                gfx.DrawString(l, font, brush, x, y, PdfSharp.Drawing.XStringFormats.TopLeft)
                 y += lh
             Next
         End Sub
@@ -197,40 +187,25 @@ Namespace Global.PDFCreatorPilot3Lib
             If String.IsNullOrEmpty(text) Then Return
             Dim state = gfx.Save()
             If angle <> 0 Then gfx.RotateAtTransform(-angle, New PdfSharp.Drawing.XPoint(x, y))
-            gfx.DrawString(text, CurrentFont(), New PdfSharp.Drawing.XSolidBrush(fillColor), x, y, PdfSharp.Drawing.XStringFormats.TopLeft)
+            gfx.DrawString(text, font, New PdfSharp.Drawing.XSolidBrush(fillColor), x, y, PdfSharp.Drawing.XStringFormats.TopLeft)
             gfx.Restore(state)
         End Sub
 
         ' ---- images ----
         ''' <summary>
-        ''' Loads an image (JPEG, PNG or BMP) and returns its index for the calls below. The file is
-        ''' looked for under the name as given, then with backslashes turned into '/', then, when
-        ''' the name has a backslash, as a file whose name literally holds it (libgdiplus under
-        ''' Mono writes "/path/bin\chart.bmp" that way), in the folder before the last '/'.
+        ''' Loads an image (JPEG, PNG or BMP) and returns its index for the calls below. A name that
+        ''' no file answers goes to libgdiplus as it is: under Mono it saved the chart under the
+        ''' literal name "/path/bin\chart.bmp", which managed file calls map away (MONO_IOMAP).
         ''' </summary>
         Public Function AddImageFromFilename(ByVal fname As String) As Integer
-            Dim bytes As Byte() = Nothing
-            For Each cand In New String() {fname, fname.Replace("\", "/")}
-                If System.IO.File.Exists(cand) Then bytes = System.IO.File.ReadAllBytes(cand) : Exit For
-            Next
-            If bytes Is Nothing Then
-                ' Managed file calls may turn the backslash into '/' (MONO_IOMAP), so the entry is
-                ' found by listing its folder and read through libgdiplus, which takes it as is.
-                Dim cut = fname.LastIndexOf("/"c)
-                Dim want = fname.Substring(cut + 1)
-                Dim parent = If(cut > 0, fname.Substring(0, cut), If(cut = 0, "/", "."))
-                If want.Contains("\") AndAlso System.IO.Directory.Exists(parent) Then
-                    For Each f In System.IO.Directory.GetFiles(parent)
-                        If f.EndsWith("/" & want, StringComparison.OrdinalIgnoreCase) Then
-                            Using bmp As New Bitmap(f)
-                                bytes = ToPng(bmp)
-                            End Using
-                            Exit For
-                        End If
-                    Next
-                End If
+            Dim bytes As Byte()
+            If System.IO.File.Exists(fname) Then
+                bytes = System.IO.File.ReadAllBytes(fname)
+            Else
+                Using bmp As New Bitmap(fname)
+                    bytes = ToPng(bmp)
+                End Using
             End If
-            If bytes Is Nothing Then Throw New System.IO.FileNotFoundException("Image not found", fname)
             Dim img As PdfSharp.Drawing.XImage
             Try
                 img = PdfSharp.Drawing.XImage.FromStream(New System.IO.MemoryStream(bytes))
@@ -269,11 +244,6 @@ Namespace Global.PDFCreatorPilot3Lib
         End Sub
 
         ' ---- helpers ----
-        Private Function CurrentFont() As PdfSharp.Drawing.XFont
-            If font Is Nothing Then PDFPAGE_SetActiveFont("Arial", False, False, False, False, 10, TxFontCharset.charsetDEFAULT_CHARSET)
-            Return font
-        End Function
-
         Private Shared Function Rgb01(ByVal r As Double, ByVal g As Double, ByVal b As Double) As PdfSharp.Drawing.XColor
             Return PdfSharp.Drawing.XColor.FromArgb(CInt(Math.Max(0, Math.Min(1, r)) * 255), CInt(Math.Max(0, Math.Min(1, g)) * 255), CInt(Math.Max(0, Math.Min(1, b)) * 255))
         End Function

@@ -43,68 +43,17 @@ Namespace Global.O2S.Components.PDFView4NET
             End Get
         End Property
 
-        ' Reads the whole PDF from the stream (left open for the caller) and counts its pages.
+        ' Reads the whole PDF from the stream (left open for the caller); PDFsharp counts its pages.
         Public Sub Load(stream As System.IO.Stream)
             If stream.CanSeek Then stream.Position = 0
             Using ms As New System.IO.MemoryStream()
                 stream.CopyTo(ms)
                 _bytes = ms.ToArray()
             End Using
-            Dim fs As System.IO.FileStream = TryCast(stream, System.IO.FileStream)
-            If fs IsNot Nothing Then FilePath = fs.Name
-            _pages.CountValue = CountPages(_bytes)
+            Using ms As New System.IO.MemoryStream(_bytes)
+                _pages.CountValue = PdfSharp.Pdf.IO.PdfReader.Open(ms, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).PageCount
+            End Using
         End Sub
-
-        ' Counts page objects: dictionaries with /Type /Page (not /Pages), once per object number so that
-        ' incremental updates are not counted twice; also looks inside compressed object streams; falls
-        ' back to the /Count of the page tree.
-        Friend Shared Function CountPages(data As Byte()) As Integer
-            Dim text As String = System.Text.Encoding.GetEncoding(28591).GetString(data)
-            Dim pageRx As New System.Text.RegularExpressions.Regex("/Type\s*/Page(?![A-Za-z0-9])")
-            Dim objRx As New System.Text.RegularExpressions.Regex("(\d+)\s+\d+\s+obj\b")
-            Dim pageObjs As New HashSet(Of String)
-            Dim inStreams As Integer = 0
-            Dim m As System.Text.RegularExpressions.Match = objRx.Match(text)
-            While m.Success
-                Dim bodyStart As Integer = m.Index + m.Length
-                Dim bodyEnd As Integer = text.IndexOf("endobj", bodyStart, StringComparison.Ordinal)
-                If bodyEnd < 0 Then bodyEnd = text.Length
-                Dim streamAt As Integer = text.IndexOf("stream", bodyStart, bodyEnd - bodyStart, StringComparison.Ordinal)
-                Dim dict As String = text.Substring(bodyStart, If(streamAt >= 0, streamAt, bodyEnd) - bodyStart)
-                If pageRx.IsMatch(dict) Then pageObjs.Add(m.Groups(1).Value)
-                If streamAt >= 0 AndAlso dict.Contains("/ObjStm") AndAlso dict.Contains("/FlateDecode") Then
-                    Dim dataStart As Integer = streamAt + 6
-                    If dataStart < text.Length AndAlso text(dataStart) = ControlChars.Cr Then dataStart += 1
-                    If dataStart < text.Length AndAlso text(dataStart) = ControlChars.Lf Then dataStart += 1
-                    Dim dataEnd As Integer = text.IndexOf("endstream", dataStart, StringComparison.Ordinal)
-                    If dataEnd > dataStart + 2 Then inStreams += pageRx.Matches(Inflate(data, dataStart, dataEnd - dataStart)).Count
-                End If
-                m = objRx.Match(text, bodyEnd)
-            End While
-            Dim total As Integer = pageObjs.Count + inStreams
-            If total > 0 Then Return total
-            Dim countRx As New System.Text.RegularExpressions.Regex("/Type\s*/Pages\b[^>]*?/Count\s+(\d+)|/Count\s+(\d+)[^>]*?/Type\s*/Pages\b")
-            For Each c As System.Text.RegularExpressions.Match In countRx.Matches(text)
-                total = Math.Max(total, CInt(c.Groups(1).Value & c.Groups(2).Value))
-            Next
-            Return total
-        End Function
-
-        Private Shared Function Inflate(data As Byte(), start As Integer, length As Integer) As String
-            Try
-                ' Skip the two-byte zlib header; DeflateStream reads the raw deflate data.
-                Using src As New System.IO.MemoryStream(data, start + 2, length - 2)
-                    Using z As New System.IO.Compression.DeflateStream(src, System.IO.Compression.CompressionMode.Decompress)
-                        Using outMs As New System.IO.MemoryStream()
-                            z.CopyTo(outMs)
-                            Return System.Text.Encoding.GetEncoding(28591).GetString(outMs.ToArray())
-                        End Using
-                    End Using
-                End Using
-            Catch
-                Return ""
-            End Try
-        End Function
 
         ' Sends the loaded file to the chosen printer (or the default one) with CUPS lp; throws when that fails.
         Public Sub Print(settings As O2S.Components.PDFView4NET.Printing.PDFPrintSettings)
@@ -120,13 +69,7 @@ Namespace Global.O2S.Components.PDFView4NET
                 psi.RedirectStandardOutput = True
                 psi.RedirectStandardError = True
                 psi.CreateNoWindow = True
-                Dim p As Process
-                Try
-                    p = Process.Start(psi)
-                Catch ex As Exception
-                    Throw New InvalidOperationException("Could not run lp: " & ex.Message, ex)
-                End Try
-                Using p
+                Using p As Process = Process.Start(psi)
                     Dim errText As System.Threading.Tasks.Task(Of String) = p.StandardError.ReadToEndAsync()
                     p.StandardOutput.ReadToEnd()
                     p.WaitForExit()
@@ -144,10 +87,6 @@ Namespace Global.O2S.Components.PDFView4NET
             Return """" & s.Replace("\", "\\").Replace("""", "\""") & """"
         End Function
 
-        Protected Overrides Sub Dispose(disposing As Boolean)
-            _bytes = Nothing
-            MyBase.Dispose(disposing)
-        End Sub
     End Class
 
     ' Shows which page of how many at which zoom, as text; no page rendering.

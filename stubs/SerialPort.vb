@@ -2,21 +2,16 @@
 ' initialisecomm (bits.vb), the designers of sync and outerwin, and the CdrvLibNet stand-in.
 ' COM<n> is a TCP connection to 127.0.0.1, port $TOXCO_COM<n>_PORT (environment variable; default
 ' 4000 + n), served by the device stand-in in stubs/device. Open fails with an IOException when
-' nothing listens there, as for an unplugged device. Received bytes become readable after the time
-' they would take on the wire at BaudRate; parity and the other line settings are kept but change
-' nothing. A type written in the program's source is bound ahead of the framework's one of the same
-' full name ("Global." keeps it out of the root namespace). The framework's Parity, StopBits,
-' Handshake and SerialData enums stay usable; the event arguments and handler are redefined because
-' the framework's arguments cannot be constructed.
+' nothing listens there, as for an unplugged device. The line settings are kept but change nothing.
+' A type written in the program's source is bound ahead of the framework's one of the same full
+' name ("Global." keeps it out of the root namespace). The framework's Parity, StopBits and
+' Handshake enums stay usable; the event arguments and handler are redefined because the
+' framework's arguments cannot be constructed.
 Namespace Global.System.IO.Ports
     Public Delegate Sub SerialDataReceivedEventHandler(ByVal sender As Object, ByVal e As SerialDataReceivedEventArgs)
 
     Public Class SerialDataReceivedEventArgs
         Inherits EventArgs
-        Public ReadOnly Property EventType As SerialData
-        Public Sub New(ByVal eventType As SerialData)
-            Me.EventType = eventType
-        End Sub
     End Class
 
     Public Class SerialPort
@@ -97,8 +92,6 @@ Namespace Global.System.IO.Ports
                 Catch
                     n = 0
                 End Try
-                ' Bytes become readable after their time on the wire (10 bits each at BaudRate).
-                If n > 0 Then System.Threading.Thread.Sleep(CInt(Math.Ceiling(n * 10000.0 / Math.Max(BaudRate, 300))))
                 SyncLock inbuf
                     If s IsNot sock Then Exit Sub
                     For i As Integer = 0 To n - 1
@@ -108,7 +101,7 @@ Namespace Global.System.IO.Ports
                     System.Threading.Monitor.PulseAll(inbuf)
                 End SyncLock
                 If n = 0 Then Exit Sub
-                If BytesToRead >= ReceivedBytesThreshold Then RaiseEvent DataReceived(Me, New SerialDataReceivedEventArgs(SerialData.Chars))
+                If BytesToRead >= ReceivedBytesThreshold Then RaiseEvent DataReceived(Me, New SerialDataReceivedEventArgs())
             Loop
         End Sub
 

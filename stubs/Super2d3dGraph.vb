@@ -231,35 +231,22 @@ Namespace Global.Super2d3dGraphLibrary
         Public Sub RefreshChart()
             Dim w As Integer = Math.Max(Width, 1), h As Integer = Math.Max(Height, 1)
             Dim bmp As New System.Drawing.Bitmap(w, h)
-            Dim pts As New List(Of System.Drawing.PointF)
-            If Series IsNot Nothing Then
-                For Each s As System.Collections.ArrayList In Series
-                    If s IsNot Nothing Then
-                        For Each p As System.Drawing.PointF In s
-                            pts.Add(p)
-                        Next
-                    End If
-                Next
-            End If
             Dim xMin As Double = XAxisScaleMinimum, xMax As Double = XAxisScaleMaximum
             Dim yMin As Double = YAxisScaleMinimum, yMax As Double = YAxisScaleMaximum
-            ' The entered limits are used; a reversed X range or an empty Y range falls back to the data.
-            If xMax < xMin Then AutoRange(pts, True, xMin, xMax)
-            If yMax <= yMin Then AutoRange(pts, False, yMin, yMax)
+            ' The entered limits are used; an empty Y range is widened by one.
             If yMax <= yMin Then yMax = yMin + 1
-            Dim font As System.Drawing.Font = If(YAxisValuesFont, New System.Drawing.Font("Arial", 8.0!))
+            Dim font As System.Drawing.Font = YAxisValuesFont
             Using g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(bmp)
                 g.Clear(System.Drawing.Color.White)
                 g.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.AntiAlias
                 Dim yLabelW As Single = g.MeasureString((-Math.Abs(yMax)).ToString("0.##"), font).Width + 4
                 ' An axis title, even a blank one, takes a band of its font's height: left of the Y
                 ' values, below the X values. printresults writes its own labels into those bands.
-                Dim yTitleFont As System.Drawing.Font = If(YAxisTitleFont, font), xTitleFont As System.Drawing.Font = If(XAxisTitleFont, font)
+                Dim yTitleFont As System.Drawing.Font = YAxisTitleFont, xTitleFont As System.Drawing.Font = XAxisTitleFont
                 Dim yTitleW As Single = If(String.IsNullOrEmpty(YAxisTitle), 0, yTitleFont.Height + 4)
                 Dim xTitleH As Single = If(String.IsNullOrEmpty(XAxisTitle), 0, xTitleFont.Height + 8)
                 Dim area As New System.Drawing.RectangleF(MarginLeft + yTitleW + yLabelW, MarginTop + font.Height \ 2,
                     w - MarginLeft - MarginRight - yTitleW - yLabelW - 2, h - MarginTop - MarginBottom - font.Height * 1.5F - 4 - xTitleH)
-                If area.Width < 10 OrElse area.Height < 10 Then area = New System.Drawing.RectangleF(0, 0, w - 1, h - 1)
                 Dim px As Func(Of Double, Single) = Function(x As Double) As Single
                              If xMax = xMin Then Return area.Left + area.Width / 2
                              Return CSng(area.Left + (x - xMin) / (xMax - xMin) * area.Width)
@@ -268,10 +255,10 @@ Namespace Global.Super2d3dGraphLibrary
                              Return CSng(area.Bottom - (y - yMin) / (yMax - yMin) * area.Height)
                          End Function
                 ' Simple axes: Y ticks with values, X ticks with reading numbers.
-                Dim axisPen As New System.Drawing.Pen(If(XAxisColor.IsEmpty, System.Drawing.Color.Black, XAxisColor))
+                Dim axisPen As New System.Drawing.Pen(XAxisColor)
                 g.DrawLine(axisPen, area.Left, area.Top, area.Left, area.Bottom)
                 g.DrawLine(axisPen, area.Left, area.Bottom, area.Right, area.Bottom)
-                Dim yDiv As Long = If(YAxisDividersCount > 0, Math.Min(YAxisDividersCount, 50), 5)
+                Dim yDiv As Long = YAxisDividersCount
                 For i As Integer = 0 To CInt(yDiv)
                     Dim v As Double = yMin + (yMax - yMin) * i / yDiv, yy As Single = py(v)
                     g.DrawLine(axisPen, area.Left - 3, yy, area.Left, yy)
@@ -303,53 +290,29 @@ Namespace Global.Super2d3dGraphLibrary
                     g.Restore(st)
                 End If
                 ' Series lines, one pen per series, cycling through SeriesLineStyle.
-                Dim defaults As System.Drawing.Color() = {System.Drawing.Color.Green, System.Drawing.Color.Orange, System.Drawing.Color.Red, System.Drawing.Color.Blue}
                 g.SetClip(System.Drawing.RectangleF.Inflate(area, 4, 4))
-                If Series IsNot Nothing Then
-                    For si As Integer = 0 To Series.Length - 1
-                        If Series(si) Is Nothing OrElse Series(si).Count = 0 Then Continue For
-                        Dim pen As System.Drawing.Pen
-                        If SeriesLineStyle IsNot Nothing AndAlso SeriesLineStyle.Length > 0 AndAlso SeriesLineStyle(si Mod SeriesLineStyle.Length) IsNot Nothing Then
-                            pen = CType(SeriesLineStyle(si Mod SeriesLineStyle.Length).Clone(), System.Drawing.Pen)
-                        Else
-                            pen = New System.Drawing.Pen(defaults(si Mod defaults.Length), 1)
-                        End If
-                        Dim line As New List(Of System.Drawing.PointF)
-                        For Each p As System.Drawing.PointF In Series(si)
-                            line.Add(New System.Drawing.PointF(px(p.X), py(p.Y)))
-                        Next
-                        If line.Count > 1 AndAlso xMax <> xMin Then
-                            g.DrawLines(pen, line.ToArray())
-                        Else
-                            ' A single reading (or an X range of 0..0): a short mark with a dot.
-                            For Each q As System.Drawing.PointF In line
-                                g.DrawLine(pen, q.X - 6, q.Y, q.X + 6, q.Y)
-                                Dim r As Single = Math.Max(pen.Width, 1.5F) + 1
-                                Using b As New System.Drawing.SolidBrush(pen.Color)
-                                    g.FillEllipse(b, q.X - r, q.Y - r, 2 * r, 2 * r)
-                                End Using
-                            Next
-                        End If
-                        pen.Dispose()
+                For si As Integer = 0 To Series.Length - 1
+                    Dim pen As System.Drawing.Pen = SeriesLineStyle(si Mod SeriesLineStyle.Length)
+                    Dim line As New List(Of System.Drawing.PointF)
+                    For Each p As System.Drawing.PointF In Series(si)
+                        line.Add(New System.Drawing.PointF(px(p.X), py(p.Y)))
                     Next
-                End If
+                    If line.Count > 1 AndAlso xMax <> xMin Then
+                        g.DrawLines(pen, line.ToArray())
+                    Else
+                        ' A single reading (or an X range of 0..0): a short mark with a dot.
+                        For Each q As System.Drawing.PointF In line
+                            g.DrawLine(pen, q.X - 6, q.Y, q.X + 6, q.Y)
+                            Dim r As Single = Math.Max(pen.Width, 1.5F) + 1
+                            Using b As New System.Drawing.SolidBrush(pen.Color)
+                                g.FillEllipse(b, q.X - r, q.Y - r, 2 * r, 2 * r)
+                            End Using
+                        Next
+                    End If
+                Next
             End Using
-            If YAxisValuesFont Is Nothing Then font.Dispose()
             Image = bmp
             _ownImage = True
-        End Sub
-
-        Private Shared Sub AutoRange(pts As List(Of System.Drawing.PointF), isX As Boolean, ByRef lo As Double, ByRef hi As Double)
-            If pts.Count = 0 Then
-                lo = 0 : hi = If(isX, 0, 1)
-                Return
-            End If
-            lo = Double.MaxValue : hi = Double.MinValue
-            For Each p As System.Drawing.PointF In pts
-                Dim v As Double = If(isX, p.X, p.Y)
-                lo = Math.Min(lo, v) : hi = Math.Max(hi, v)
-            Next
-            If Not isX Then lo = Math.Min(lo, 0)
         End Sub
 
         Protected Overrides Sub OnPaint(e As System.Windows.Forms.PaintEventArgs)
@@ -367,13 +330,11 @@ Namespace Global.Super2d3dGraphLibrary
         End Sub
 
         Public Sub AddPoint(x As Double, y As Double)
-            If _series.Count = 0 Then NewSerie()
             _series(_series.Count - 1).Add(New System.Drawing.PointF(CSng(x), CSng(y)))
         End Sub
 
         Public Sub ApplyTo(graph As Super2d3dGraph)
             graph.Series = _series.ToArray()
-            If graph.AutoRefresh Then graph.RefreshChart()
         End Sub
     End Class
 
