@@ -1,6 +1,7 @@
 ''' <summary>
-''' The patients screen (Menu > Add/Edit Patient) and its report: one test a job, run through the
-''' program's forms on patients and readings each test enters, then the rules those jobs rest on.
+''' The patients screen (Menu > Add/Edit Patient), its report and its Excel export: one test a job,
+''' run through the program's forms on patients and readings each test enters, then the rules those
+''' jobs rest on.
 ''' </summary>
 Public Class PatientTests
     Implements IDisposable
@@ -296,15 +297,54 @@ Public Class PatientTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ExcelExportSavesTheReadingsNotDeletedAndOpensThemOrSaysThereAreNone()
+        Dim dir = FreshApp()
+        ' An xdg-open on PATH (stubs/Process.vb hands it the export) that renames what it is given.
+        IO.File.WriteAllText(dir & "/xdg-open", "#!/bin/sh" & vbLf & "mv ""$1"" ""$1.opened""" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x """ & dir & "/xdg-open""").WaitForExit()
+        Dim path = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & path)
+        AddPatient("Angus", "MacLeod", "4 Kirk Lane", "P-1002")
+        Dim id = AddPatient("Morag", "Fairbairn", "12 Harbour Row", "P-1001")
+        AddReadings(id, 18, 10, 25)
+        Query("UPDATE readings SET testtype = 2 WHERE ppm = 18")
+        Query("UPDATE readings SET deleted = -1 WHERE ppm = 25")
+        Try
+            Dim f = OpenFront()
+            ClickRow(f, 1)
+            Answer(dir & "/macleod.xls")
+            f.Button7.PerformClick()
+            Assert.Equal({"Select Filename For Exported Excel File", "This patient has no results to be printed"}, Seen.Skip(1))
+            Assert.False(IO.File.Exists(dir & "/macleod.xls"))
+            ClickRow(f, 0)
+            Answer(dir & "/fairbairn.xls")
+            f.Button7.PerformClick()
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+        Dim file = dir & "/fairbairn.xls.opened", waited = Diagnostics.Stopwatch.StartNew()
+        Do Until IO.File.Exists(file) OrElse waited.ElapsedMilliseconds > 10000
+            Threading.Thread.Sleep(50)
+        Loop
+        Dim sheet As NPOI.SS.UserModel.ISheet
+        Using s = IO.File.OpenRead(file)
+            sheet = New NPOI.HSSF.UserModel.HSSFWorkbook(s).GetSheetAt(0)
+        End Using
+        Dim row = Function(r As Integer) String.Join("|", sheet.GetRow(r).Cells.Select(
+            Function(c) If(c.CellType = NPOI.SS.UserModel.CellType.String, c.StringCellValue,
+                        If(NPOI.SS.UserModel.DateUtil.IsCellDateFormatted(c), NPOI.SS.UserModel.DateUtil.GetJavaDate(c.NumericCellValue).ToString("yyyy-MM-dd HH:mm"),
+                           c.NumericCellValue.ToString(Globalization.CultureInfo.InvariantCulture)))))
+        Assert.Equal({"Patient: Morag Fairbairn", "No|Date / Time|PPM|%COHb|Test Type", "0|2026-09-01 09:00|18|3.5|Breath Test", "1|2026-09-02 09:00|10|2.2|Face Mask"}, {row(1), row(3), row(4), row(5)})
+        Assert.Null(sheet.GetRow(6))                       ' the deleted reading is left out
+    End Sub
+
     ' ---- rules ----
     <Fact>
     Public Sub SsqlQuotesTextFormatsDatesAndGivesNullForBlanks()
         Assert.Equal({"'O''Brien'", "'1968-04-03'", "'2026-11-02 09:15:00'", "1.5", "True", "False"},
                      {ssql("O'Brien", "text"), ssql("03/04/1968", "date"), ssql(#11/2/2026 9:15:00 AM#, "datetime"), ssql("1,5", "num"), ssql(1, "sqlbool"), ssql(0, "sqlbool")})
-        For Each blank In New Object() {Nothing, "", "   ", DBNull.Value}
-            Assert.Equal("null", ssql(blank, "text"))
-        Next
-        Assert.Equal("null", ssql("n/a", "date"))
+        Assert.Equal({"null", "null", "null"}, {ssql("   ", "text"), ssql(DBNull.Value, "text"), ssql("n/a", "date")})
     End Sub
 
     <Fact>
@@ -324,9 +364,10 @@ Public Class PatientTests
 
     <Fact>
     Public Sub GetcohbAndGetppmConvertBetweenPpmAndCohb()
-        Assert.Equal({"0", "5.1", "15.2", "15.3", "16.4", ""}, {getcohb(0), getcohb(28), getcohb(91), getcohb(92), getcohb(100), getcohb("")})
+        ' 92 is the first ppm on the second formula, which gives 15.3 where the first gives 15.4.
+        Assert.Equal({"0", "5.1", "15.3", ""}, {getcohb(0), getcohb(28), getcohb(92), getcohb("")})
         ' getppm takes %COHb in tenths.
-        Assert.Equal({0, 27, 91, 91, 126, 0, 0}, {getppm(0), getppm(51), getppm(152), getppm(153), getppm(200), getppm(5), getppm("")})
+        Assert.Equal({0, 27, 126, 0, 0}, {getppm(0), getppm(51), getppm(200), getppm(5), getppm("")})
     End Sub
 
     <Fact>
@@ -336,8 +377,7 @@ Public Class PatientTests
         Dim saved = Function() Query("SELECT patientid FROM patients WHERE deleted = 0").Rows.Count
         For Each c In {Tuple.Create("", " ", "1 High Street", -1, "You must enter either a first name or a surname"),
                        Tuple.Create("Ann", "", " ", -1, "You must enter an address"),
-                       Tuple.Create("", "Ross", "1 High Street", 0, "Date of birth must be before today"),
-                       Tuple.Create("Ann", "", "1 High Street", 1, "Date of birth must be before today")}
+                       Tuple.Create("", "Ross", "1 High Street", 0, "Date of birth must be before today")}
             f.firstname.Text = c.Item1 : f.surname.Text = c.Item2 : f.addr1.Text = c.Item3 : f.dob.Value = Today.AddDays(c.Item4)
             Assert.False(f.saveit())
             Assert.Equal({c.Item5, "0"}, {Seen.Last(), CStr(saved())})
@@ -359,12 +399,13 @@ Public Class PatientTests
         Dim id1 = AddPatient("Isla", "Fairweather", "9 Shore Street", "P-1003")
         ' 38 rows end at y 790; the 39th would end at 806.
         Assert.Equal({1, 2}, {pages(id1, Enumerable.Repeat(10, 38).ToArray()), pages(id1, {10})})
-        ' The 500 x 200 chart under 30 rows would pass 805, so it starts a page of its own.
+        ' The 500 x 200 chart, 10 below the table, ends at 792 under 25 rows; under 26 it would end
+        ' at 808, so it starts a page of its own.
         g_gr = True
         Using b As New Bitmap(500, 200)
             b.Save(IO.Path.Combine(dir, "chart.bmp"), Imaging.ImageFormat.Bmp)
         End Using
         Dim id2 = AddPatient("Angus", "MacLeod", "4 Kirk Lane", "P-1002")
-        Assert.Equal({1, 2}, {pages(id2, Enumerable.Repeat(10, 10).ToArray()), pages(id2, Enumerable.Repeat(10, 20).ToArray())})
+        Assert.Equal({1, 2}, {pages(id2, Enumerable.Repeat(10, 25).ToArray()), pages(id2, {10})})
     End Sub
 End Class

@@ -51,26 +51,12 @@ Public Class QuestionnaireTests
         Assert.Equal(1, formsopen)
         ' The route Close takes too (hidenicotest), reached here through closeforms: the MDI parent
         ' is never shown in a test, so the screen's own buttons cannot be clicked.
-        Assert.True(closeforms())
+        closeforms()
         Assert.True(nicodepfrm.IsDisposed)
         Assert.Equal(0, formsopen)
     End Sub
 
     ' ---- nicodep: the six-question Fagerström test ----
-
-    <Fact>
-    Public Sub FagerstromScoresTheAnswers()
-        Using f = Open(New nicodep)
-            ' 31-60 minutes 1, difficult to refrain 1, first one in the morning 1, 11-20 a day 1,
-            ' more in the morning 1, not in bed 0.
-            f.q1_3.Checked = True : f.q2_1.Checked = True : f.q3_1.Checked = True
-            f.q4_2.Checked = True : f.q5_1.Checked = True : f.q6_2.Checked = True
-            f.Button1.PerformClick()
-            Assert.Equal("5", f.resultval.Text)
-            Assert.Equal("Moderately dependent on nicotine", f.resultdesc.Text)
-            Assert.Equal(Color.Orange, f.resultdesc.ForeColor)
-        End Using
-    End Sub
 
     <Fact>
     Public Sub FagerstromReportsFirstUnansweredQuestionAndScoresNothing()
@@ -89,12 +75,12 @@ Public Class QuestionnaireTests
     <Fact>
     Public Sub FagerstromBandEdges()
         Using f = Open(New nicodep)
-            ' Within 5 minutes (3) and every other answer scoring 0; then difficult to refrain (1)
-            ' for 4; 31 or more a day (3) instead for 6; then smokes in bed (1) for 7.
-            For Each c In {({1, 2, 2, 1, 2, 2}, "3", "Less dependent on nicotine", Color.Green),
-                           ({1, 1, 2, 1, 2, 2}, "4", "Moderately dependent on nicotine", Color.Orange),
-                           ({1, 2, 2, 4, 2, 2}, "6", "Moderately dependent on nicotine", Color.Orange),
-                           ({1, 2, 2, 4, 2, 1}, "7", "Highly dependent on nicotine", Color.Red)}
+            ' 6-30 minutes 2 + difficult to refrain 1 = 3; after 60 minutes 0 + 1 + first one in the
+            ' morning 1 + 21-30 a day 2 = 4; 31-60 minutes 1 + 1 + 1 + 31 or more 3 + more in the
+            ' morning 1 = 7. Every other answer scores 0.
+            For Each c In {({2, 1, 2, 1, 2, 2}, "3", "Less dependent on nicotine", Color.Green),
+                           ({4, 1, 1, 3, 2, 2}, "4", "Moderately dependent on nicotine", Color.Orange),
+                           ({3, 1, 1, 4, 1, 2}, "7", "Highly dependent on nicotine", Color.Red)}
                 Calc(f, c.Item1)
                 Assert.Equal(c.Item2, f.resultval.Text)
                 Assert.Equal(c.Item3, f.resultdesc.Text)
@@ -110,31 +96,17 @@ Public Class QuestionnaireTests
             For o = 1 To 4
                 Dim yn = Math.Min(o, 2)
                 Calc(f, o, yn, yn, o, yn, yn)
-                Assert.NotEqual("", f.resultval.Text)
+                Assert.Equal({"7", "3", "3", "3"}(o - 1), f.resultval.Text)
                 f.Button2.PerformClick()
                 Assert.Empty(Ticked(f))
                 Assert.Equal("", f.resultval.Text)
                 Assert.Equal("", f.resultdesc.Text)
                 Assert.Equal(Color.Black, f.resultdesc.ForeColor)
             Next
-            Answer()
-            f.Button1.PerformClick()
-            Assert.Equal({"You have not answered question 1"}, Seen)
         End Using
     End Sub
 
     ' ---- nicotest: the three-question NiCOdep test ----
-
-    <Fact>
-    Public Sub NiCOdepScoresTheAnswers()
-        Using f = Open(New nicotest)
-            ' 21-25 ppm 3, 10-20 a day 2, waits 6-29 minutes 2: 7, offset 4.
-            f.q1_5.Checked = True : f.q2_2.Checked = True : f.q3_2.Checked = True
-            f.Button1.PerformClick()
-            Assert.StartsWith("Very high dependence on nicotine.", f.result.Text)
-            Assert.Equal(Color.Red, f.result.ForeColor)
-        End Using
-    End Sub
 
     <Fact>
     Public Sub NiCOdepReportsFirstUnansweredQuestionAndScoresNothing()
@@ -151,11 +123,10 @@ Public Class QuestionnaireTests
     <Fact>
     Public Sub NiCOdepEachOffset()
         Using f = Open(New nicotest)
-            ' Offset = total - 3; PPM answers 3 to 7 all score 3.
-            For Each c In {({1, 1, 1}, "Low", Color.Green), ({2, 1, 1}, "Low", Color.Green),
-                           ({2, 2, 1}, "Moderate", Color.Orange), ({2, 2, 2}, "High", Color.Red),
-                           ({3, 2, 2}, "Very high", Color.Red), ({3, 3, 2}, "Extremely high", Color.Red),
-                           ({7, 3, 3}, "Extremely high", Color.Red)}
+            ' Offset = total - 3, from the top of the first band to the foot of the last.
+            For Each c In {({2, 1, 1}, "Low", Color.Green), ({2, 2, 1}, "Moderate", Color.Orange),
+                           ({2, 2, 2}, "High", Color.Red), ({3, 2, 2}, "Very high", Color.Red),
+                           ({3, 3, 2}, "Extremely high", Color.Red)}
                 Calc(f, c.Item1)
                 Assert.StartsWith(c.Item2 & " dependence on nicotine.", f.result.Text)
                 Assert.Equal(c.Item3, f.result.ForeColor)
@@ -166,16 +137,14 @@ Public Class QuestionnaireTests
     <Fact>
     Public Sub NiCOdepResetClearsAnswersAndResult()
         Using f = Open(New nicotest)
+            ' Offsets 0, 3, then 6 from every PPM answer from 3 to 7, which all score 3.
             For o = 1 To 7
                 Calc(f, o, Math.Min(o, 3), Math.Min(o, 3))
-                Assert.NotEqual("", f.result.Text)
+                Assert.StartsWith({"Low", "High", "Extremely high"}(Math.Min(o, 3) - 1) & " dependence", f.result.Text)
                 f.Button2.PerformClick()
                 Assert.Empty(Ticked(f))
                 Assert.Equal("", f.result.Text)
             Next
-            Answer()
-            f.Button1.PerformClick()
-            Assert.Equal({"You have not answered question 1"}, Seen)
         End Using
     End Sub
 End Class

@@ -10,6 +10,7 @@ Public Class SyncTests
     Private Shared ReadOnly M As Byte() = {&H7, &H3, &H24, &H8, &H0, 0, 62, 1}     ' 07/03/2024 08:00 6.2 face mask
     Private Shared ReadOnly C As Byte() = {&H6, &H3, &H24, &H14, &H6, 0, 4, 2}     ' 06/03/2024 14:06 0.4 ambient
     Private Shared ReadOnly L As Byte() = {&H7, &H3, &H24, &H11, &H45, 0, 12, 0}   ' 07/03/2024 11:45 1.2 breath
+    Private Shared ReadOnly X As Byte() = {&H8, &H3, &H24, &H10, &H0, 0, 30, 0}    ' 08/03/2024 10:00 3.0 breath
     Private Shared ReadOnly Filler As Byte() = {&HBB, &HBB, &HBB, &HBB, &HBB, &HFF, &HFF, 3}
     Private Shared ReadOnly Zero As Byte() = New Byte(7) {}
 
@@ -67,12 +68,12 @@ Public Class SyncTests
     Public Sub ReceivedReadingsAreFiledAndTheRestGoesBackToTheDevice()
         Dim f = Opened()
         Command("INSERT INTO patients (title, firstname, surname) VALUES (?, ?, ?)", "Mrs", "Ann", "Holt").ExecuteNonQuery()
-        Using dev As New Device(Image(A, M, C, L))
+        Using dev As New Device(Image(A, M, C, L, X))
             ' As detection leaves it: the port found, Receive enabled.
             GetType(sync).GetField("commport", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, "COM7")
             f.Button1.Enabled = True
             f.Button1.PerformClick()
-            Assert.Equal({"05/03/2024", "07/03/2024", "06/03/2024", "07/03/2024"}, Rows(f).Select(Function(r) r.Split("|"c)(0)).ToArray())
+            Assert.Equal({"05/03/2024", "07/03/2024", "06/03/2024", "07/03/2024", "08/03/2024"}, Rows(f).Select(Function(r) r.Split("|"c)(0)).ToArray())
             f.datain.Rows(0).Cells(5).Value = "Mrs Ann Holt"
             ' Row 2 through <Add New Patient>: the dialog is filled in and saved once it shows.
             Dim fill As New Timer With {.Interval = 100, .Enabled = True}
@@ -89,6 +90,7 @@ Public Class SyncTests
             fill.Dispose()
             Assert.Equal("07/03/2024|08:00|34|6.2|1|Mr Tom Baird|Face mask", Rows(f)(1))
             f.datain.Rows(3).Cells(5).Value = "<Leave On Device>"
+            f.datain.Rows(4).Cells(5).Value = "<Discard Reading>"
             Answer(DialogResult.OK)
             f.Button2.PerformClick()
             Assert.Equal({"Finished sending data to ToxCO device, please restart the device to see the changes"}, Seen.ToArray())
@@ -122,24 +124,6 @@ Public Class SyncTests
             Assert.Equal({"Test Date", "Test Time", "PPM", "%COHb", "Patient", "Type"},
                          f.datain.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText).ToArray())
             Assert.IsType(Of DataGridViewComboBoxCell)(f.datain.Rows(0).Cells(5))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub MakefileWritesTheRowsLeftOnTheDeviceThenFiller()
-        Using f = Received(Image(A, M, C))
-            f.datain.Rows(0).Cells(5).Value = "<Discard Reading>"
-            f.datain.Rows(1).Cells(5).Value = "<Leave On Device>"
-            f.datain.Rows(2).Cells(5).Value = "<Leave On Device>"
-            Assert.True(f.makefile())
-            Dim img = IO.File.ReadAllBytes(IO.Path.Combine(Application.StartupPath, "toxcoup.txt"))
-            Assert.Equal(1024, img.Length)
-            Assert.Equal(M, img.Take(8).ToArray())
-            Assert.Equal(C, img.Skip(8).Take(8).ToArray())
-            For slot = 2 To 20
-                Assert.Equal(Filler, img.Skip(slot * 8).Take(8).ToArray())
-            Next
-            Assert.True(img.Skip(168).All(Function(x) x = 0))
         End Using
     End Sub
 

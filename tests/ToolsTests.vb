@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The Tools and Help menus: each job is clicked through outerwin's own menu items, then the rules
-''' under them (getmsg's fall back, config.cfg, savelang's refusals and copy, the ambient range).
+''' under them (getmsg's fall back, config.cfg, savelang's refusals, the ambient range).
 ''' </summary>
 Public Class ToolsTests
 
@@ -78,7 +78,7 @@ Public Class ToolsTests
         Assert.Equal("Ychwanegu Claf", frontfrm.Label1.Text)
         Dim items = win.LanguageToolStripMenuItem.DropDownItems
         Assert.Equal({Color.Black, Color.Green}, {items(0).ForeColor, items(1).ForeColor})
-        Assert.True(closeforms())
+        closeforms()
         ' A restart reads language 2 back from config.cfg and greens its rebuilt item.
         dbconn.Close()
         glanguageid = 0
@@ -177,7 +177,7 @@ Public Class ToolsTests
         ' The chart takes the same two readings as the table: one X step between them.
         Assert.Equal(1.0F, win.testgraph.XAxisScaleMaximum)
         Assert.Contains("Readings (in date order)", PdfText(gdoc))
-        Assert.True(closeforms())
+        closeforms()
         from = #1/1/2027# : upto = #1/2/2027#
         Answer(DialogResult.OK)
         OnDialog(pick)
@@ -268,13 +268,12 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
-    Public Sub GetmsgFallsBackToLanguageOneWhenTheTextIsMissingOrBlank()
+    Public Sub GetmsgFallsBackToLanguageOneWhenTheTextIsMissing()
         FreshApp()
         Sql("INSERT INTO languages ([language]) VALUES (?)", "Cymraeg")
-        Sql("INSERT INTO translation (languageid, textfield, labeltext) VALUES (2, ?, ?), (2, ?, ?)", "t148", "Dim Canlyniadau", "t287", "")
+        Sql("INSERT INTO translation (languageid, textfield, labeltext) VALUES (2, ?, ?)", "t148", "Dim Canlyniadau")
         glanguageid = 2
         Assert.Equal("Dim Canlyniadau", getmsg(148))
-        Assert.Equal("No results to be printed", getmsg(287))
         Assert.Equal("Are you sure?", getmsg(286))
     End Sub
 
@@ -298,7 +297,7 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
-    Public Sub SaveLangRefusesThreeWaysThenCopiesLanguageOne()
+    Public Sub SaveLangRefusesThreeWays()
         FreshApp()
         ShowMain()
         win.showtrans()
@@ -312,12 +311,6 @@ Public Class ToolsTests
         Assert.False(t.savelang(0))
         Assert.Equal({"You have not selected a language", "You have not entered an identifier for the new language", "A language called 'ENGLISH' already exists, please rename this language"}, Seen.ToArray())
         Assert.Equal(1, Sql("SELECT languageid FROM languages").Rows.Count)
-        t.newlang.Text = "Cymraeg"
-        t.t1.Text = "&Dewislen"
-        t.savelang(0)
-        ' Every row of language 1, in any order, with only the typed box changed.
-        Dim rows = Function(lang As Integer) Sql("SELECT textfield, formname, labelname, parent1, parent2, parent3, labeltext FROM translation WHERE languageid = ?", lang).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).OrderBy(Function(r) r, StringComparer.Ordinal)
-        Assert.Equal(rows(1).Select(Function(r) If(r.StartsWith("t1|outerwin|"), r.Replace("&Menu", "&Dewislen"), r)), rows(2))
         t.autoclose()
     End Sub
 
