@@ -262,11 +262,8 @@ Public Class PatientTests
     Public Sub ViewerPrintsThroughLpAndShowsItsMessageWhenLpFails()
         Dim dir = FreshApp()
         ' An lp on PATH that keeps its arguments and the file it is given, and exits with LP_EXIT.
-        IO.File.WriteAllText(dir & "/lp", "#!/bin/sh" & vbLf & "cd """ & dir & """ && echo ""$@"" > lp-args" & vbLf &
-                             "for a in ""$@""; do f=""$a""; done; cp ""$f"" printed.pdf" & vbLf & "exit ${LP_EXIT:-0}" & vbLf)
-        Diagnostics.Process.Start("chmod", "+x """ & dir & "/lp""").WaitForExit()
-        Dim path = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", dir & ":" & path)
+        Dim path = OnPath(dir, "lp", "cd """ & dir & """ && echo ""$@"" > lp-args" & vbLf &
+                                     "for a in ""$@""; do f=""$a""; done; cp ""$f"" printed.pdf" & vbLf & "exit ${LP_EXIT:-0}")
         ' What a print gives: the message it showed, else the pages lp was handed.
         Dim print = Function(act As Action, lpExit As String)
                         Environment.SetEnvironmentVariable("LP_EXIT", lpExit)
@@ -301,10 +298,7 @@ Public Class PatientTests
     Public Sub ExcelExportSavesTheReadingsNotDeletedAndOpensThemOrSaysThereAreNone()
         Dim dir = FreshApp()
         ' An xdg-open on PATH (stubs/Process.vb hands it the export) that renames what it is given.
-        IO.File.WriteAllText(dir & "/xdg-open", "#!/bin/sh" & vbLf & "mv ""$1"" ""$1.opened""" & vbLf)
-        Diagnostics.Process.Start("chmod", "+x """ & dir & "/xdg-open""").WaitForExit()
-        Dim path = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", dir & ":" & path)
+        Dim path = OnPath(dir, "xdg-open", "mv ""$1"" ""$1.opened""")
         AddPatient("Angus", "MacLeod", "4 Kirk Lane", "P-1002")
         Dim id = AddPatient("Morag", "Fairbairn", "12 Harbour Row", "P-1001")
         AddReadings(id, 18, 10, 25)

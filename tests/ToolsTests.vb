@@ -214,10 +214,7 @@ Public Class ToolsTests
         ' A stand-in opener on the PATH records what the desktop is asked to open.
         Dim bin = IO.Path.Combine(dir, "bin")
         IO.Directory.CreateDirectory(bin)
-        IO.File.WriteAllText(bin & "/xdg-open", "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & dir & "/opened""" & vbLf)
-        System.Diagnostics.Process.Start("chmod", "+x " & bin & "/xdg-open").WaitForExit()
-        Dim path = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", bin & ":" & path)
+        Dim path = OnPath(bin, "xdg-open", "echo ""$1"" >> """ & dir & "/opened""")
         Try
             IO.File.WriteAllText(dir & "/toxcodev_1.pdf", "") : IO.File.WriteAllText(dir & "/toxco_2.pdf", "")
             win.MicroToolStripMenuItem.PerformClick()

@@ -38,6 +38,15 @@ Public Module Ui
         tick.Enabled = True
     End Sub
 
+    ''' <summary>Puts a shell script named name in dir, first on the PATH; gives the PATH to put back.</summary>
+    Public Function OnPath(ByVal dir As String, ByVal name As String, ByVal script As String) As String
+        IO.File.WriteAllText(dir & "/" & name, "#!/bin/sh" & vbLf & script & vbLf)
+        Diagnostics.Process.Start("chmod", "+x """ & dir & "/" & name & """").WaitForExit()
+        Dim path = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & path)
+        Return path
+    End Function
+
     Private Function field(ByVal o As Object, ByVal name As String) As Object
         Dim t = o.GetType()
         Do While t IsNot Nothing
