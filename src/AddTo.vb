@@ -16,7 +16,7 @@ Module addto
     End Sub
 
     Public Sub AddTonum(ByVal FieldValue As Object, ByVal FieldName As String)
-        If FieldValue <> Nothing Then
+        If FieldValue IsNot Nothing AndAlso CStr(FieldValue) <> "" Then
             If Not IsNumeric(FieldValue) Then Throw New ArgumentException("Value is not a number.", "FieldValue")
             If argcount > 0 Then mycriteria = mycriteria & " and "
             mycriteria = mycriteria & FieldName & " = " & FieldValue

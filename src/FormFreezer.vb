@@ -62,6 +62,7 @@ Public Class FormFreezer
     ''' Call only after prepFreeze or Freeze has created the picture.
     ''' </summary>
     Public Sub showpic()
+        PictureBox.BringToFront()
         PictureBox.Visible = True
     End Sub
 
@@ -115,6 +116,7 @@ Public Class FormFreezer
         On Error Resume Next
         outerwin.Controls.Remove(PictureBox)
         On Error GoTo 0
+        PictureBox.Image.Dispose()
         PictureBox.Dispose()
         PictureBox = Nothing
 

@@ -100,6 +100,7 @@ Public Class addpatient
                 r.Dispose()
                 Return False
             End Try
+            r.Dispose()
 
             ' The new record's number is read as the largest patientid in patients after the
             ' insert.

@@ -43,7 +43,7 @@ Module bits
     Public Function popcomboet(ByVal sqlin As String, ByVal combo As ComboBox) As Boolean
 
         Dim dbcommand As New OleDb.OleDbCommand(sqlin, dbconn)
-        dbcommand.CommandType = CommandType.TableDirect
+        dbcommand.CommandType = CommandType.Text
 
         Dim dbadapter As New OleDb.OleDbDataAdapter
         Dim dbtable As New DataTable
@@ -272,7 +272,7 @@ failed:
     Public Function poplist(ByVal sqlstr As String, ByVal cont As DataGridView) As Boolean
 
         Dim dbcommand As New OleDb.OleDbCommand(sqlstr, dbconn)
-        dbcommand.CommandType = CommandType.TableDirect
+        dbcommand.CommandType = CommandType.Text
 
         Dim dbadapter As New OleDb.OleDbDataAdapter
         Dim dbtable As New DataTable
@@ -360,7 +360,7 @@ failed:
         Dim dbread As DataRow
 
         dbcommand = New OleDb.OleDbCommand(sqlstr, dbconn)
-        dbcommand.CommandType = CommandType.TableDirect
+        dbcommand.CommandType = CommandType.Text
 
         dbadapter.SelectCommand = dbcommand
         Try
@@ -404,7 +404,7 @@ reset:
     Public Function popcombo(ByVal sqlin As String, ByVal combo As ComboBox) As Boolean
 
         Dim dbcommand As New OleDb.OleDbCommand(sqlin, dbconn)
-        dbcommand.CommandType = CommandType.TableDirect
+        dbcommand.CommandType = CommandType.Text
 
         Dim dbadapter As New OleDb.OleDbDataAdapter
         Dim dbtable As New DataTable
@@ -449,7 +449,7 @@ reset:
                                ByVal whatdoin As String) As Boolean
 
         Dim dbcommand As New OleDb.OleDbCommand(sqlin, dbconn)
-        dbcommand.CommandType = CommandType.TableDirect
+        dbcommand.CommandType = CommandType.Text
 
         Dim dbadapter As New OleDb.OleDbDataAdapter
         Dim dbtable As New DataTable
@@ -503,7 +503,7 @@ reset:
     Public Function getpatientid(ByVal sqlin As String, ByVal patientname As String) As Long
 
         Dim dbcommand As New OleDb.OleDbCommand(sqlin, dbconn)
-        dbcommand.CommandType = CommandType.TableDirect
+        dbcommand.CommandType = CommandType.Text
 
         Dim dbadapter As New OleDb.OleDbDataAdapter
         Dim dbtable As New DataTable
@@ -550,7 +550,7 @@ reset:
     Public Function getpos(ByVal sqlin As String, ByVal whatdoin As String) As Integer
 
         Dim dbcommand As New OleDb.OleDbCommand(sqlin, dbconn)
-        dbcommand.CommandType = CommandType.TableDirect
+        dbcommand.CommandType = CommandType.Text
 
         Dim dbadapter As New OleDb.OleDbDataAdapter
         Dim dbtable As New DataTable
@@ -601,7 +601,7 @@ found:
     Public Function poplistbox(ByVal sqlin As String, ByVal combo As ListBox) As Boolean
 
         Dim dbcommand As New OleDb.OleDbCommand(sqlin, dbconn)
-        dbcommand.CommandType = CommandType.TableDirect
+        dbcommand.CommandType = CommandType.Text
 
         Dim dbadapter As New OleDb.OleDbDataAdapter
         Dim dbtable As New DataTable
@@ -645,7 +645,7 @@ found:
     Public Function poplistboxvd(ByVal sqlin As String, ByVal combo As ListBox) As Boolean
 
         Dim dbcommand As New OleDb.OleDbCommand(sqlin, dbconn)
-        dbcommand.CommandType = CommandType.TableDirect
+        dbcommand.CommandType = CommandType.Text
 
         Dim dbadapter As New OleDb.OleDbDataAdapter
         Dim dbtable As New DataTable
@@ -689,7 +689,7 @@ found:
     Public Function popcomboadd(ByVal sqlin As String, ByVal combo As ComboBox) As Boolean
 
         Dim dbcommand As New OleDb.OleDbCommand(sqlin, dbconn)
-        dbcommand.CommandType = CommandType.TableDirect
+        dbcommand.CommandType = CommandType.Text
 
         Dim dbadapter As New OleDb.OleDbDataAdapter
         Dim dbtable As New DataTable
@@ -745,7 +745,7 @@ found:
         Dim dbread As DataRow
 
         dbcommand = New OleDb.OleDbCommand(sqlstr, dbconn)
-        dbcommand.CommandType = CommandType.TableDirect
+        dbcommand.CommandType = CommandType.Text
 
         dbadapter.SelectCommand = dbcommand
         Try
@@ -800,7 +800,7 @@ reset:
         Dim dbread As DataRow
 
         dbcommand = New OleDb.OleDbCommand(sqlstr, dbconn)
-        dbcommand.CommandType = CommandType.TableDirect
+        dbcommand.CommandType = CommandType.Text
 
         dbadapter.SelectCommand = dbcommand
         Try
@@ -856,7 +856,7 @@ reset:
         Dim dbread As DataRow
 
         dbcommand = New OleDb.OleDbCommand(sqlstr, dbconn)
-        dbcommand.CommandType = CommandType.TableDirect
+        dbcommand.CommandType = CommandType.Text
 
         dbadapter.SelectCommand = dbcommand
         Try
@@ -994,7 +994,7 @@ noport:
                 openforms(i).poplang()
             End If
         Next
-
+        Return True
     End Function
 
     ''' <summary>
@@ -1004,7 +1004,7 @@ noport:
     Public Function poplangout() As Boolean
 
         Dim dbcommand As New OleDb.OleDbCommand("SELECT [language] from [languages] order by [languageid]", dbconn)
-        dbcommand.CommandType = CommandType.TableDirect
+        dbcommand.CommandType = CommandType.Text
 
         Dim dbadapter As New OleDb.OleDbDataAdapter
         Dim dbtable As New DataTable
@@ -1060,7 +1060,7 @@ noport:
                                                 "WHERE readings.deleted = 0 And patients.patientid = " & patientid & _
                                                 " ORDER BY readings.readingdate, readings.readingid", dbconn)
 
-        dbcommand.CommandType = CommandType.TableDirect
+        dbcommand.CommandType = CommandType.Text
         Dim ky, ok As String
         ky = ""
         ok = ""

@@ -180,7 +180,8 @@ ErrHand:
                 ' prompt to update
                 MsgBox("A data update is required, please make sure no one is accessing the coddata.cdd file via an instance of ToxCO+", MsgBoxStyle.Exclamation, "Data Update")
                 While (ver <> glob.datarequired)
-                    ' update needed
+                    ' update needed: each pass takes the data one version on
+                    ver = ver + 1
                 End While
 
                 ' update the data version
@@ -202,7 +203,7 @@ ErrHand:
         Dim da As New OleDbDataAdapter
         Dim ds As New DataSet
         Dim dc = New OleDbCommand("select * from " & tabname, glob.dbconn)
-        dc.CommandType = CommandType.TableDirect
+        dc.CommandType = CommandType.Text
         da.SelectCommand = dc
         Try
             da.Fill(ds)

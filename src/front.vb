@@ -25,7 +25,7 @@ Public Class front
         Dim DS As New DataSet()
         Dim SQLstring As String = ""
         Dim objCmd As New OleDb.OleDbCommand("select [labelname],[labeltext],[parent1],[parent2],[parent3] from [translation] where [languageid] = " & glanguageid & " and formname = 'front' order by [parent1],[parent2],[parent3],[labelname]", dbconn)
-        objCmd.CommandType = CommandType.TableDirect
+        objCmd.CommandType = CommandType.Text
         Dim objDA As New OleDbDataAdapter
         objDA.SelectCommand = objCmd
         Try
@@ -386,7 +386,7 @@ Public Class front
         Dim DS As New DataSet()
         Dim SQLstring As String = ""
         Dim objCmd As New OleDb.OleDbCommand("select * from patients where patientid = " & patientid, dbconn)
-        objCmd.CommandType = CommandType.TableDirect
+        objCmd.CommandType = CommandType.Text
         Dim objDA As New OleDbDataAdapter
         objDA.SelectCommand = objCmd
         Try
@@ -588,7 +588,7 @@ Public Class front
             Dim dt As New DataTable()
             Dim DS As New DataSet()
             Dim objCmd As New OleDb.OleDbCommand("SELECT patients.title, patients.surname, patients.firstname, patients.addr1, patients.addr2, patients.addr3, patients.addr4, patients.addr5, patients.postcode, patients.sex, patients.patientno, patients.dob, readings.readingdate, readings.readingid, readings.ppm, readings.cohb, readings.deleted, patients.patientid FROM patients INNER JOIN readings ON patients.patientid = readings.patientid WHERE readings.deleted = 0 And patients.patientid = " & patientid & " ORDER BY readings.readingdate, readings.readingid", dbconn)
-            objCmd.CommandType = CommandType.TableDirect
+            objCmd.CommandType = CommandType.Text
             Dim objDA As New OleDbDataAdapter
             objDA.SelectCommand = objCmd
             Try
@@ -615,7 +615,7 @@ Public Class front
                 End If
             Next thisrow
 
-            Dim mx As Object = dmax("ppm", "readings", "patientid = " & patientid)
+            Dim mx As Object = dmax("ppm", "readings", "patientid = " & patientid & " and deleted = 0")
             Dim debug_ny As Object = -5
             Dim debug_nm As Object = 0
             If Not mx < 25 Then

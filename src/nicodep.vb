@@ -187,7 +187,7 @@ Public Class nicodep
 
         cmd = New OleDbCommand("select [labelname],[labeltext],[parent1],[parent2],[parent3] from [translation] where [languageid] = " & glanguageid & " and formname = 'nicodep' order by [parent1],[parent2],[parent3],[labelname]", dbconn)
 
-        cmd.CommandType = CommandType.TableDirect
+        cmd.CommandType = CommandType.Text
         da.SelectCommand = cmd
 
         Try
@@ -195,7 +195,7 @@ Public Class nicodep
         Catch ex As OleDbException
             Dim msg, ttl As Object
 
-            msg = getmsg(151)
+            msg = getmsg(128)
             ttl = getmsg(149)
 
             ' Falls back to English when the lookup is empty.

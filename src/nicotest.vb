@@ -124,14 +124,14 @@ Public Class nicotest
         Dim langcode As String = ""
 
         Dim sqlcmd As New OleDb.OleDbCommand("select [labelname],[labeltext],[parent1],[parent2],[parent3] from [translation] where [languageid] = " & CStr(glob.glanguageid) & " and formname = 'nicotest' order by [parent1],[parent2],[parent3],[labelname]", glob.dbconn)
-        sqlcmd.CommandType = CommandType.TableDirect
+        sqlcmd.CommandType = CommandType.Text
         dataadapter.SelectCommand = sqlcmd
 
         Try
             dataadapter.Fill(myDataSet)
         Catch ex As OleDb.OleDbException
             Dim er1, er2 As Object
-            er2 = bits.getmsg(151)
+            er2 = bits.getmsg(128)
             er1 = bits.getmsg(149)
             If er2 = "" Or er1 = "" Then
                 er2 = "An error occured translating the form, the raw error message follows:"

@@ -584,8 +584,8 @@ Public Class outerwin
         ' CREATE A DATACOMMAND
         Dim daPostsCommandG04 As New OleDbCommand("select [labelname],[labeltext],[parent1],[parent2],[parent3] from [translation] where [languageid] = " & glanguageid & " and formname = '" & "outerwin" & "' order by [parent1],[parent2],[parent3],[labelname]", dbconn)
 
-        ' SET THE COMMAND TYPE TO TABLE DIRECT
-        daPostsCommandG04.CommandType = CommandType.TableDirect
+        ' SET THE COMMAND TYPE TO TEXT
+        daPostsCommandG04.CommandType = CommandType.Text
 
         ' SET THE DATAADAPTER SELECT COMMAND TO THE COMMAND STRING
         daPostsG04.SelectCommand = daPostsCommandG04
@@ -827,10 +827,10 @@ Public Class outerwin
         Dim dsG04 As New DataSet
 
         ' CREATE A DATACOMMAND
-        Dim daPostsCommandG04 As New OleDbCommand("SELECT patients.title, patients.surname, patients.firstname, patients.addr1, patients.addr2, patients.addr3, patients.addr4, patients.addr5, patients.postcode, patients.sex, patients.patientno, patients.dob, readings.readingdate, readings.readingid, readings.ppm, readings.cohb, readings.deleted, patients.patientid FROM patients INNER JOIN readings ON patients.patientid = readings.patientid WHERE readings.deleted = 0 And patients.patientid = " & patientid & " and readings.readingdate between #" & Format(CDate(datefrom), "MM/dd/yyyy") & " 00:00# and #" & Format(CDate(dateto), "MM/dd/yyyy") & " 23:59# ORDER BY readings.readingdate, readings.readingid", dbconn)
+        Dim daPostsCommandG04 As New OleDbCommand("SELECT patients.title, patients.surname, patients.firstname, patients.addr1, patients.addr2, patients.addr3, patients.addr4, patients.addr5, patients.postcode, patients.sex, patients.patientno, patients.dob, readings.readingdate, readings.readingid, readings.ppm, readings.cohb, readings.deleted, patients.patientid FROM patients INNER JOIN readings ON patients.patientid = readings.patientid WHERE readings.deleted = 0 And patients.patientid = " & patientid & " and readings.readingdate between #" & Format(CDate(datefrom), "MM\/dd\/yyyy") & " 00:00# and #" & Format(CDate(dateto), "MM\/dd\/yyyy") & " 23:59# ORDER BY readings.readingdate, readings.readingid", dbconn)
 
-        ' SET THE COMMAND TYPE TO TABLE DIRECT
-        daPostsCommandG04.CommandType = CommandType.TableDirect
+        ' SET THE COMMAND TYPE TO TEXT
+        daPostsCommandG04.CommandType = CommandType.Text
 
         ' SET THE DATAADAPTER SELECT COMMAND TO THE COMMAND STRING
         daPostsG04.SelectCommand = daPostsCommandG04
@@ -878,9 +878,9 @@ Public Class outerwin
 
         Next
 
-        ' The Y scale uses the patient's highest ppm across all readings, not only those in the
-        ' date range.
-        Dim bb = dmax("ppm", "readings", "patientid = " & patientid)
+        ' The Y scale uses the patient's highest ppm across all readings not deleted, not only
+        ' those in the date range.
+        Dim bb = dmax("ppm", "readings", "patientid = " & patientid & " and deleted = 0")
 
 
         'CREATE A GRAPH AND SAVE AS BMP IN APPPATH

@@ -29,11 +29,12 @@ Module printbits
             oc = New OleDb.OleDbCommand("SELECT patients.title, patients.surname, patients.firstname, patients.addr1, patients.addr2, patients.addr3, patients.addr4, patients.addr5, patients.postcode, patients.sex, patients.patientno, patients.dob, readings.readingdate, readings.readingid, readings.ppm, readings.cohb, readings.deleted, patients.patientid, readings.testtype FROM patients INNER JOIN readings ON patients.patientid = readings.patientid WHERE readings.deleted = 0 And patients.patientid = " & patientid & " ORDER BY readings.readingdate, readings.readingid", dbconn)
         Else
             ' Dates go into # literals as MM/dd/yyyy because that literal form is read month first
-            ' whatever the Windows locale. 00:00 to 23:59 spans whole days from datefrom to
-            ' dateto.
-            oc = New OleDb.OleDbCommand("SELECT patients.title, patients.surname, patients.firstname, patients.addr1, patients.addr2, patients.addr3, patients.addr4, patients.addr5, patients.postcode, patients.sex, patients.patientno, patients.dob, readings.readingdate, readings.readingid, readings.ppm, readings.cohb, readings.deleted, patients.patientid, readings.testtype FROM patients INNER JOIN readings ON patients.patientid = readings.patientid WHERE readings.deleted = 0 And patients.patientid = " & patientid & " and readings.readingdate between #" & Format(CDate(datefrom), "MM/dd/yyyy") & " 00:00# and #" & Format(CDate(dateto), "MM/dd/yyyy") & " 23:59# ORDER BY readings.readingdate, readings.readingid", dbconn)
+            ' whatever the Windows locale; the slashes are escaped so that Format keeps them
+            ' whatever the locale's date separator. 00:00 to 23:59 spans whole days from datefrom
+            ' to dateto.
+            oc = New OleDb.OleDbCommand("SELECT patients.title, patients.surname, patients.firstname, patients.addr1, patients.addr2, patients.addr3, patients.addr4, patients.addr5, patients.postcode, patients.sex, patients.patientno, patients.dob, readings.readingdate, readings.readingid, readings.ppm, readings.cohb, readings.deleted, patients.patientid, readings.testtype FROM patients INNER JOIN readings ON patients.patientid = readings.patientid WHERE readings.deleted = 0 And patients.patientid = " & patientid & " and readings.readingdate between #" & Format(CDate(datefrom), "MM\/dd\/yyyy") & " 00:00# and #" & Format(CDate(dateto), "MM\/dd\/yyyy") & " 23:59# ORDER BY readings.readingdate, readings.readingid", dbconn)
         End If
-        oc.CommandType = CommandType.TableDirect
+        oc.CommandType = CommandType.Text
         da.SelectCommand = oc
         Try
             da.Fill(ds)
@@ -217,7 +218,7 @@ Module printbits
                 toppos += 16
                 Dim row As Integer = 0
                 ' r counts every row across all pages and is not reset when row is.
-                Dim r As Integer = -1
+                Dim r As Integer = 0
                 For Each dr In dt.Rows
                     r = r + 1
                     Dim tp As Object = 16
@@ -353,35 +354,43 @@ Module printbits
             pno = pno + 1
             toppos = 42
             If whereat = "results" Then
+                ' The same header row as on the first page, so the columns line up with the rows.
                 .PDFPAGE_SetLineWidth(1)
                 .PDFPAGE_MoveTo(42, toppos)
-                .PDFPAGE_LineTo(552, toppos)
+                .PDFPAGE_LineTo(If(printtype = 2, 384, 484), toppos)
                 .PDFPAGE_Stroke()
                 .PDFPAGE_SetLineWidth(1)
                 .PDFPAGE_MoveTo(42, toppos)
                 .PDFPAGE_LineTo(42, toppos + 16)
                 .PDFPAGE_Stroke()
                 .PDFPAGE_SetLineWidth(1)
-                .PDFPAGE_MoveTo(206, toppos)
-                .PDFPAGE_LineTo(206, toppos + 16)
+                .PDFPAGE_MoveTo(92, toppos)
+                .PDFPAGE_LineTo(92, toppos + 16)
                 .PDFPAGE_Stroke()
                 .PDFPAGE_SetLineWidth(1)
-                .PDFPAGE_MoveTo(270, toppos)
-                .PDFPAGE_LineTo(270, toppos + 16)
+                .PDFPAGE_MoveTo(256, toppos)
+                .PDFPAGE_LineTo(256, toppos + 16)
                 .PDFPAGE_Stroke()
                 .PDFPAGE_SetLineWidth(1)
-                .PDFPAGE_MoveTo(334, toppos)
-                .PDFPAGE_LineTo(334, toppos + 16)
+                .PDFPAGE_MoveTo(320, toppos)
+                .PDFPAGE_LineTo(320, toppos + 16)
                 .PDFPAGE_Stroke()
                 .PDFPAGE_SetLineWidth(1)
-                .PDFPAGE_MoveTo(552, toppos)
-                .PDFPAGE_LineTo(552, toppos + 16)
+                .PDFPAGE_MoveTo(384, toppos)
+                .PDFPAGE_LineTo(384, toppos + 16)
                 .PDFPAGE_Stroke()
                 .PDFPAGE_SetActiveFont(fontname, True, False, False, False, 10, PDFCreatorPilot3Lib.TxFontCharset.charsetDEFAULT_CHARSET)
-                .PDFPAGE_UnicodeTextBox(44, toppos + 2, 204, toppos + 16, "Reading Date", PDFCreatorPilot3Lib.TxHorJust.txLeft, PDFCreatorPilot3Lib.TxVertJust.txTop)
-                .PDFPAGE_UnicodeTextBox(208, toppos + 2, 268, toppos + 16, "PPM", PDFCreatorPilot3Lib.TxHorJust.txLeft, PDFCreatorPilot3Lib.TxVertJust.txTop)
-                .PDFPAGE_UnicodeTextBox(272, toppos + 2, 332, toppos + 16, "%COHb", PDFCreatorPilot3Lib.TxHorJust.txLeft, PDFCreatorPilot3Lib.TxVertJust.txTop)
-                .PDFPAGE_UnicodeTextBox(336, toppos + 2, 550, toppos + 16, "Notes", PDFCreatorPilot3Lib.TxHorJust.txLeft, PDFCreatorPilot3Lib.TxVertJust.txTop)
+                If printtype = 1 Then
+                    .PDFPAGE_SetLineWidth(1)
+                    .PDFPAGE_MoveTo(484, toppos)
+                    .PDFPAGE_LineTo(484, toppos + 16)
+                    .PDFPAGE_Stroke()
+                    .PDFPAGE_UnicodeTextBox(386, toppos + 2, 484, toppos + 16, Replace(getmsg(294), ":", ""), PDFCreatorPilot3Lib.TxHorJust.txLeft, PDFCreatorPilot3Lib.TxVertJust.txTop)
+                End If
+                .PDFPAGE_UnicodeTextBox(44, toppos + 2, 92, toppos + 16, Replace(getmsg(296), ":", ""), PDFCreatorPilot3Lib.TxHorJust.txLeft, PDFCreatorPilot3Lib.TxVertJust.txTop)
+                .PDFPAGE_UnicodeTextBox(94, toppos + 2, 254, toppos + 16, Replace(getmsg(295), ":", ""), PDFCreatorPilot3Lib.TxHorJust.txLeft, PDFCreatorPilot3Lib.TxVertJust.txTop)
+                .PDFPAGE_UnicodeTextBox(258, toppos + 2, 318, toppos + 16, Replace(getmsg(297), ":", ""), PDFCreatorPilot3Lib.TxHorJust.txLeft, PDFCreatorPilot3Lib.TxVertJust.txTop)
+                .PDFPAGE_UnicodeTextBox(322, toppos + 2, 382, toppos + 16, Replace(getmsg(298), ":", ""), PDFCreatorPilot3Lib.TxHorJust.txLeft, PDFCreatorPilot3Lib.TxVertJust.txTop)
                 toppos += 16
             End If
         End With

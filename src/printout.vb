@@ -74,8 +74,9 @@ Public Class printout
                 Try
                     tcommand.ExecuteNonQuery()
                 Catch
-                    ' A failed write returns here, after the file was copied but before the
-                    ' preview changes.
+                    ' A failed write is reported and returns here, after the file was copied but
+                    ' before the preview changes.
+                    MsgBox(getmsg(150), MsgBoxStyle.Exclamation, getmsg(149))
                     Exit Sub
                 End Try
                 tcommand.Dispose()
@@ -95,6 +96,7 @@ Public Class printout
                 tcommand.ExecuteNonQuery()
                 tcommand.Dispose()
             Catch
+                MsgBox(getmsg(150), MsgBoxStyle.Exclamation, getmsg(149))
             End Try
         End If
     End Sub

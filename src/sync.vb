@@ -744,7 +744,7 @@ commerr:
 
         Dim poplookup As New OleDb.OleDbCommand("select [labelname],[labeltext],[parent1],[parent2],[parent3] from [translation] where [languageid] = " & glanguageid & " and formname = 'sync' order by [parent1],[parent2],[parent3],[labelname]", dbconn)
 
-        poplookup.CommandType = CommandType.TableDirect
+        poplookup.CommandType = CommandType.Text
         daptr.SelectCommand = poplookup
 
         Dim tempdatar As DataRow

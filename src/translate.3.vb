@@ -19,6 +19,7 @@ ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles TabControl1.DrawItem
             myPath.AddRectangle(TabControl1.GetTabRect(x))
         Next
         e.Graphics.FillPath(Brushes.White, myPath)
+        myPath.Dispose()
 
 
         Dim _TextBrush As SolidBrush = New SolidBrush(Color.LightGray)
@@ -326,7 +327,7 @@ ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles TabControl1.DrawItem
 
         Next
         clearlang(2)
-        Return False
+        Return True
     End Function
 
 

@@ -8,7 +8,7 @@ Partial Public Class translate
     Public Sub clearlang(ByVal whatdoin)
 
         ' Control names are "t" & t while the cases test t - 1, so case 72 means box "t73".
-        ' Indexes in no case (5, 126 to 153, 167 to 202) are skipped. Controls(name) looks only at
+        ' Indexes in no case (5, 127 to 153, 167 to 202) are skipped. Controls(name) looks only at
         ' direct children of that tab page, so every listed box must sit there.
         For t = 1 To 208
             Select Case t - 1
@@ -16,7 +16,7 @@ Partial Public Class translate
                     TabPage1.Controls("t" & t).Text = Nothing
                 Case 14 To 29
                     TabPage2.Controls("t" & t).Text = Nothing
-                Case 30 To 36
+                Case 30 To 36, 126
                     TabPage7.Controls("t" & t).Text = Nothing
                 Case 37 To 52
                     TabPage3.Controls("t" & t).Text = Nothing

@@ -97,8 +97,7 @@ Namespace Global.System.Data.OleDb
     End Class
 
     ''' <summary>
-    ''' CommandType is kept but ignored: TableDirect commands hold SQL text here, which is run as it
-    ''' is.
+    ''' A TableDirect command's text names a table, whose rows it reads, as in OleDb.
     ''' </summary>
     Public Class OleDbCommand
         Public Property CommandText As String
@@ -128,7 +127,8 @@ Namespace Global.System.Data.OleDb
         ''' </summary>
         Friend Function ToSqlite() As Mono.Data.Sqlite.SqliteCommand
             If Connection Is Nothing OrElse Connection.State <> ConnectionState.Open Then Throw New OleDbException("The connection is not open.")
-            Dim cmd As New Mono.Data.Sqlite.SqliteCommand(JetSql.Translate(CommandText), Connection.sqlite)
+            Dim sql As String = If(CommandType = CommandType.TableDirect, "SELECT * FROM [" & CommandText & "]", CommandText)
+            Dim cmd As New Mono.Data.Sqlite.SqliteCommand(JetSql.Translate(sql), Connection.sqlite)
             For Each p As OleDbParameter In Parameters
                 Dim v As Object = p.Value
                 If v Is Nothing Then v = DBNull.Value

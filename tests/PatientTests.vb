@@ -393,6 +393,9 @@ Public Class PatientTests
         Dim id1 = AddPatient("Isla", "Fairweather", "9 Shore Street", "P-1003")
         ' 38 rows end at y 790; the 39th would end at 806.
         Assert.Equal({1, 2}, {pages(id1, Enumerable.Repeat(10, 38).ToArray()), pages(id1, {10})})
+        ' The second page repeats the first page's header row, column for column.
+        Dim heads = PdfText(gdoc).Split({vbLf, vbFormFeed}, StringSplitOptions.None).Where(Function(l) l.Contains("Date / Time")).Select(Function(l) String.Join(" ", l.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)))
+        Assert.Equal({"No Date / Time PPM %COHb Test Type", "No Date / Time PPM %COHb Test Type"}, heads)
         ' The 500 x 200 chart, 10 below the table, ends at 792 under 25 rows; under 26 it would end
         ' at 808, so it starts a page of its own.
         g_gr = True

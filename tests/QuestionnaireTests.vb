@@ -4,10 +4,12 @@
 ''' </summary>
 Public Class QuestionnaireTests
 
-    ''' <summary>A fresh data file, then the form shown so its Load translates it.</summary>
+    ''' <summary>A fresh data file, then the form shown so its Load translates it, with no error.</summary>
     Private Shared Function Open(Of T As Form)(ByVal f As T) As T
         FreshApp()
+        Answer()
         f.Show()
+        Assert.Empty(Seen)
         Return f
     End Function
 

@@ -57,13 +57,6 @@ Public Class ToolsTests
         Sql("INSERT INTO readings (patientid, readingdate, ppm, cohb, deleted, testtype) VALUES (?, ?, ?, ?, 0, 1)", patientid, at, ppm, CDbl(getcohb(ppm)))
     End Sub
 
-    Private Function PdfText(ByVal file As String) As String
-        Dim p = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & file.Replace("\", "/") & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim text = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return text
-    End Function
-
     <Fact>
     Public Sub LanguageChoiceRecaptionsOpenScreensAndSurvivesRestart()
         Dim dir = FreshApp()
@@ -148,10 +141,20 @@ Public Class ToolsTests
 
     ''' <summary>
     ''' The range takes whole days: 00:00 on the first day and 23:59 on the last are in, 23:59 the
-    ''' day before and 00:00 the day after are out.
+    ''' day before and 00:00 the day after are out. Run in German, whose date separator is ".".
     ''' </summary>
     <Fact>
     Public Sub PrintAmbientChartsAndPrintsTheWholeDaysOfItsRange()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            PrintAmbient()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    Private Sub PrintAmbient()
         FreshApp()
         ShowMain()
         ' savechart writes chart.bmp beside the exe (here the test host's) and the report reads it
@@ -171,9 +174,9 @@ Public Class ToolsTests
         OnDialog(pick)
         win.PrintAmbientReadingsToolStripMenuItem.PerformClick()
         Assert.Equal({gapppos & "\rep_1.pdf", "Page 1 of 1"}, {gdoc, pdf.pagenolab.Text})
-        Dim rows = PdfText(gdoc).Split({vbLf}, StringSplitOptions.None).Where(Function(l) l.Contains("/2026 ")).Select(Function(l) String.Join(" ", l.Split({" "c}, StringSplitOptions.RemoveEmptyEntries))).ToArray()
+        Dim rows = PdfText(gdoc).Split({vbLf}, StringSplitOptions.None).Where(Function(l) l.Contains(".2026 ")).Select(Function(l) String.Join(" ", l.Split({" "c}, StringSplitOptions.RemoveEmptyEntries))).ToArray()
         ' (A reading at midnight prints its date alone, as CStr gives it.)
-        Assert.Equal({"0 01/12/2026 4 1.3", "1 10/12/2026 23:59:00 7 1.8"}, rows)
+        Assert.Equal({"1 01.12.2026 4 1,3", "2 10.12.2026 23:59:00 7 1,8"}, rows)
         ' The chart takes the same two readings as the table: one X step between them.
         Assert.Equal(1.0F, win.testgraph.XAxisScaleMaximum)
         Assert.Contains("Readings (in date order)", PdfText(gdoc))

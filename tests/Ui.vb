@@ -47,6 +47,14 @@ Public Module Ui
         Return path
     End Function
 
+    ''' <summary>The report's text as pdftotext -layout lays it out.</summary>
+    Public Function PdfText(ByVal file As String) As String
+        Dim p = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & file.Replace("\", "/") & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return text
+    End Function
+
     Private Function field(ByVal o As Object, ByVal name As String) As Object
         Dim t = o.GetType()
         Do While t IsNot Nothing
