@@ -111,10 +111,19 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Public Function ExecuteNonQuery() As Integer
+            Return Guarded(Function()
+                               Using cmd As Mono.Data.Sqlite.SqliteCommand = ToSqlite()
+                                   Return cmd.ExecuteNonQuery()
+                               End Using
+                           End Function)
+        End Function
+
+        ''' <summary>
+        ''' Runs work, raising any failure as an OleDbException, which is what the callers catch.
+        ''' </summary>
+        Friend Shared Function Guarded(Of T)(ByVal work As Func(Of T)) As T
             Try
-                Using cmd As Mono.Data.Sqlite.SqliteCommand = ToSqlite()
-                    Return cmd.ExecuteNonQuery()
-                End Using
+                Return work()
             Catch ex As OleDbException
                 Throw
             Catch ex As Exception
@@ -154,15 +163,11 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Private Function Run(ByVal fill As Func(Of Mono.Data.Sqlite.SqliteDataAdapter, Integer)) As Integer
-            Try
-                Using cmd As Mono.Data.Sqlite.SqliteCommand = SelectCommand.ToSqlite(), da As New Mono.Data.Sqlite.SqliteDataAdapter(cmd)
-                    Return fill(da)
-                End Using
-            Catch ex As OleDbException
-                Throw
-            Catch ex As Exception
-                Throw New OleDbException(ex.Message, ex)
-            End Try
+            Return OleDbCommand.Guarded(Function()
+                                            Using cmd As Mono.Data.Sqlite.SqliteCommand = SelectCommand.ToSqlite(), da As New Mono.Data.Sqlite.SqliteDataAdapter(cmd)
+                                                Return fill(da)
+                                            End Using
+                                        End Function)
         End Function
 
         Public Sub Dispose()

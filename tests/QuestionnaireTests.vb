@@ -63,7 +63,6 @@ Public Class QuestionnaireTests
     <Fact>
     Public Sub FagerstromReportsFirstUnansweredQuestionAndScoresNothing()
         Using f = Open(New nicodep)
-            Answer()
             ' Questions 1 to q - 1 answered, q to 6 not: question q is the one reported.
             For q = 1 To 6
                 Calc(f, Enumerable.Repeat(1, q - 1).ToArray())
@@ -113,7 +112,6 @@ Public Class QuestionnaireTests
     <Fact>
     Public Sub NiCOdepReportsFirstUnansweredQuestionAndScoresNothing()
         Using f = Open(New nicotest)
-            Answer()
             For q = 1 To 3
                 Calc(f, Enumerable.Repeat(1, q - 1).ToArray())
                 Assert.Equal("", f.result.Text)
