@@ -17,6 +17,8 @@ Public Module Ui
         Elvavik.glob.gdatapos = ""
         Elvavik.glob.glanguageid = 0
         Elvavik.glob.formsopen = 0
+        ' A freeze left by an earlier test may cover a main window since disposed.
+        Elvavik.glob.ff = Nothing
         Array.Clear(Elvavik.glob.openforms, 0, Elvavik.glob.openforms.Length)
         Seen.Clear()
         answers.Clear()
