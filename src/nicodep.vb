@@ -25,7 +25,7 @@ Public Class nicodep
     Private Sub nicodep_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Help opens by topic ID (navigator set in the designer), so keyword 7 is a topic ID, not
         ' a search word.
-        HelpProvider1.HelpNamespace = gapppos & "\" & "ToxCO.chm"
+        HelpProvider1.HelpNamespace = gapppos & "\ToxCO.chm"
         HelpProvider1.SetHelpKeyword(Me, 7)
         poplang()
         Timer1.Enabled = True
@@ -181,7 +181,6 @@ Public Class nicodep
         Dim dt As New DataTable
         Dim ds As New DataSet
 
-        Dim sql As String = ""
         Dim dr As DataRow
         Dim cmd As OleDbCommand
 

@@ -9,12 +9,12 @@ Public Class nicotest
         Timer1.Enabled = False
     End Sub
 
-    Private Sub nicodep_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub nicotest_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         HelpProvider1.HelpNamespace = glob.gapppos & "\ToxCO.chm"
         ' The form's help navigator is TopicId, so this keyword is used as topic id 8 in
         ' ToxCO.chm.
-        HelpProvider1.SetHelpKeyword(Me, CStr(8))
+        HelpProvider1.SetHelpKeyword(Me, 8)
 
 
         poplang()
@@ -39,60 +39,60 @@ Public Class nicotest
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
 
-        Dim score1 As Integer = 0
-        Dim er1, er2 As Object
-        er2 = bits.getmsg(151)
-        er1 = bits.getmsg(149)
+        Dim score As Integer = 0
+        Dim msg, ttl As Object
+        msg = bits.getmsg(151)
+        ttl = bits.getmsg(149)
         ' If either message is missing, both fall back to English, so title and text stay in one
         ' language.
-        If er2 = "" Or er1 = "" Then
-            er2 = "You have not answered question"
-            er1 = "Error"
+        If msg = "" Or ttl = "" Then
+            msg = "You have not answered question"
+            ttl = "Error"
         End If
         ' Questions are checked in order and the first unanswered one stops the calculation. Its
         ' number is appended to the message.
         If q1_1.Checked = False And q1_2.Checked = False And q1_3.Checked = False And q1_4.Checked = False And q1_5.Checked = False And q1_6.Checked = False And q1_7.Checked = False Then
-            MsgBox(er2 & " 1", MsgBoxStyle.Exclamation, er1)
+            MsgBox(msg & " 1", MsgBoxStyle.Exclamation, ttl)
             Exit Sub
         Else
             ' Only the first two PPM bands score differently. q1_3 through q1_7 all score 3.
             If q1_1.Checked = True Then
-                score1 += 1
+                score += 1
             ElseIf q1_2.Checked = True Then
-                score1 += 2
+                score += 2
             Else
-                score1 += 3
+                score += 3
             End If
         End If
         If q2_1.Checked = False And q2_2.Checked = False And q2_3.Checked = False Then
-            MsgBox(er2 & " 2", MsgBoxStyle.Exclamation, er1)
+            MsgBox(msg & " 2", MsgBoxStyle.Exclamation, ttl)
             Exit Sub
         Else
             If q2_1.Checked = True Then
-                score1 += 1
+                score += 1
             ElseIf q2_2.Checked = True Then
-                score1 += 2
+                score += 2
             Else
-                score1 += 3
+                score += 3
             End If
         End If
         If q3_1.Checked = False And q3_2.Checked = False And q3_3.Checked = False Then
-            MsgBox(er2 & " 3", MsgBoxStyle.Exclamation, er1)
+            MsgBox(msg & " 3", MsgBoxStyle.Exclamation, ttl)
             Exit Sub
         Else
             If q3_1.Checked = True Then
-                score1 += 1
+                score += 1
             ElseIf q3_2.Checked = True Then
-                score1 += 2
+                score += 2
             Else
-                score1 += 3
+                score += 3
             End If
         End If
 
         ' Each question scores 1 to 2 to 3, so the total runs 3 to 9 and this offset 0 to 6.
         ' Example: q1_2, q2_1 and q3_3 give 2 + 1 + 3 = 6, offset 3, which shows result3 in red.
         ' Offsets 5 and 6 both fall to Case Else.
-        Select Case (score1 - 3)
+        Select Case (score - 3)
 
             Case 0, 1
                 ' The hidden result1 to result5 boxes get no text in the designer. Their text
@@ -121,24 +121,23 @@ Public Class nicotest
         Dim langrow As DataRow
         Dim langtable As New DataTable
         Dim myDataSet As New DataSet
-        Dim langcode As String = ""
 
-        Dim sqlcmd As New OleDb.OleDbCommand("select [labelname],[labeltext],[parent1],[parent2],[parent3] from [translation] where [languageid] = " & CStr(glob.glanguageid) & " and formname = 'nicotest' order by [parent1],[parent2],[parent3],[labelname]", glob.dbconn)
+        Dim sqlcmd As New OleDb.OleDbCommand("select [labelname],[labeltext],[parent1],[parent2],[parent3] from [translation] where [languageid] = " & glob.glanguageid & " and formname = 'nicotest' order by [parent1],[parent2],[parent3],[labelname]", glob.dbconn)
         sqlcmd.CommandType = CommandType.Text
         dataadapter.SelectCommand = sqlcmd
 
         Try
             dataadapter.Fill(myDataSet)
         Catch ex As OleDb.OleDbException
-            Dim er1, er2 As Object
-            er2 = bits.getmsg(128)
-            er1 = bits.getmsg(149)
-            If er2 = "" Or er1 = "" Then
-                er2 = "An error occured translating the form, the raw error message follows:"
-                er1 = "Error"
+            Dim msg, ttl As Object
+            msg = bits.getmsg(128)
+            ttl = bits.getmsg(149)
+            If msg = "" Or ttl = "" Then
+                msg = "An error occured translating the form, the raw error message follows:"
+                ttl = "Error"
             End If
             ' On a query failure the form keeps its designer texts.
-            MessageBox.Show(er2 & vbCrLf & vbCrLf & ex.Message, er1)
+            MessageBox.Show(msg & vbCrLf & vbCrLf & ex.Message, ttl)
             myDataSet.Dispose()
             myDataSet = Nothing
             langtable.Dispose()
