@@ -6,8 +6,8 @@ Public Class front
     Dim ignoreme As Integer = 0
     Dim patientid As Long
     Private Sub front_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Me.HelpProvider1.HelpNamespace = gAppPos & "\toxco.chm"
-        Me.HelpProvider1.SetHelpKeyword(Me, CStr(2))
+        Me.HelpProvider1.HelpNamespace = gapppos & "\toxco.chm"
+        Me.HelpProvider1.SetHelpKeyword(Me, 2)
         ignoreme = 1
         If poplist("SELECT patientid,firstname,surname,addr1 from patients where deleted = 0 order by surname", custlist) Then
             resetlist()
@@ -23,7 +23,6 @@ Public Class front
         ignoreme = 1
         Dim dt As New DataTable()
         Dim DS As New DataSet()
-        Dim SQLstring As String = ""
         Dim objCmd As New OleDb.OleDbCommand("select [labelname],[labeltext],[parent1],[parent2],[parent3] from [translation] where [languageid] = " & glanguageid & " and formname = 'front' order by [parent1],[parent2],[parent3],[labelname]", dbconn)
         objCmd.CommandType = CommandType.Text
         Dim objDA As New OleDbDataAdapter
@@ -242,14 +241,14 @@ Public Class front
     End Sub
     Private Sub front_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         GroupBox1.Width = Me.Width - 24 * gscalex
-        Dim ratio2 As Object = (Me.Height) / (526 * gscalex)
-        GroupBox1.Height = (198 * gscalex) * ratio2
+        Dim ratio As Object = (Me.Height) / (526 * gscalex)
+        GroupBox1.Height = (198 * gscalex) * ratio
         custlist.Width = GroupBox1.Width - 12
         custlist.Height = GroupBox1.Height - 52
 
         GroupBox2.Top = GroupBox1.Bottom + 6 * gscalex
         GroupBox2.Width = Me.Width - 24 * gscalex
-        GroupBox2.Height = (240 * gscalex) * ratio2
+        GroupBox2.Height = (240 * gscalex) * ratio
 
         If custlist.Columns.Count > 0 Then resetlist()
 
@@ -384,7 +383,6 @@ Public Class front
         ignoreme = 1
         Dim dt As New DataTable()
         Dim DS As New DataSet()
-        Dim SQLstring As String = ""
         Dim objCmd As New OleDb.OleDbCommand("select * from patients where patientid = " & patientid, dbconn)
         objCmd.CommandType = CommandType.Text
         Dim objDA As New OleDbDataAdapter
@@ -428,10 +426,8 @@ Public Class front
         Button4.Visible = True
         Button6.Visible = True
         If checkexcel() Then Button7.Visible = True
-        Dim yrs As Object = 18
         If Not IsDBNull(thisrow.Item("dob")) Then
             dob.Text = Format(thisrow.Item("dob"), "short date")
-            yrs = DateDiff("y", thisrow.Item("dob"), Now)
         End If
         DS.Dispose()
         DS = Nothing
@@ -504,9 +500,9 @@ Public Class front
                                 ssql(dob.Text, "date") & "," & _
                                 ssql(patientno.Text, "text") & ")"
             End If
-            Dim objCmd2 As New OleDb.OleDbCommand(sqlstring, dbconn)
+            Dim objCmd As New OleDb.OleDbCommand(sqlstring, dbconn)
             Try
-                objCmd2.ExecuteNonQuery()
+                objCmd.ExecuteNonQuery()
             Catch
                 Dim msgtext As Object = getmsg(150)
                 Dim msgtitle As Object = getmsg(149)
@@ -515,10 +511,10 @@ Public Class front
                     msgtitle = "Error"
                 End If
                 MsgBox(msgtext, MsgBoxStyle.Exclamation, msgtitle)
-                objCmd2.Dispose()
+                objCmd.Dispose()
                 Return False
             End Try
-            objCmd2.Dispose()
+            objCmd.Dispose()
             Me.isdirty = False
             Return True
         End If
@@ -605,7 +601,6 @@ Public Class front
             dt = DS.Tables(0)
             Dim xc As Integer = -1
             Dim ppms As String = ""
-            Dim cohb As String = ""
             For Each thisrow As DataRow In dt.Rows
                 xc = xc + 1
                 If Not ppms = "" Then
@@ -616,15 +611,15 @@ Public Class front
             Next thisrow
 
             Dim mx As Object = dmax("ppm", "readings", "patientid = " & patientid & " and deleted = 0")
-            Dim debug_ny As Object = -5
-            Dim debug_nm As Object = 0
+            Dim ytick As Object = -5
+            Dim ymax As Object = 0
             If Not mx < 25 Then
-                Do While debug_ny < mx
-                    debug_ny = debug_ny + 5
-                    debug_nm = debug_ny
+                Do While ytick < mx
+                    ytick = ytick + 5
+                    ymax = ytick
                 Loop
             Else
-                debug_nm = 25
+                ymax = 25
             End If
 
             If xc > -1 Then
@@ -632,8 +627,8 @@ Public Class front
                     .LicenseeIdentifier = "YOUR-LICENSEE-ID"
                     .AutoRefresh = False
                     .Title = ""
-                    .Height = CInt(200)
-                    .Width = CInt(500)
+                    .Height = 200
+                    .Width = 500
 
                     .Style = STYLE2D3D.STYLE3D_3DLINE
                     .BackStyle = STYLEBACKGROUND.STYLEBK_GRADIENT
@@ -645,12 +640,12 @@ Public Class front
 
                     .YAxisScaleMode = SCALEMODE.SCALE_VALUES_OVERRIDE
                     .YAxisScaleMinimum = 0
-                    .YAxisScaleMaximum = CLng(debug_nm)
+                    .YAxisScaleMaximum = ymax
                     .YAxisDividersCount = 5
                     .XAxisScaleMode = SCALEMODE.SCALE_VALUES_OVERRIDE
                     .XAxisScaleMinimum = 0
                     .XAxisScaleMaximum = xc
-                    .XAxisDividersCount = CLng(xc)
+                    .XAxisDividersCount = xc
                     .YAxisTitle = "   "
                     .XAxisTitle = "   "
                     .ShowXAxis = True
@@ -679,9 +674,9 @@ Public Class front
         End Try
     End Function
     Public Function getprof(ByVal whichone, ByVal prof) As Long
-        Dim getnpav = dlookup(whichone, "profiles", "profilename = " & ssql(prof, "text") & " and status <> 3")
-        If Not getnpav = "" Then
-            Return getnpav
+        Dim retval = dlookup(whichone, "profiles", "profilename = " & ssql(prof, "text") & " and status <> 3")
+        If Not retval = "" Then
+            Return retval
         Else
             Return 0
         End If

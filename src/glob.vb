@@ -28,7 +28,7 @@ Module glob
     Public frontfrm As front
     Public syncfrm As sync
     Public nicofrm As nicodep
-    Public nicodepfrm As nicotest
+    Public nicotestfrm As nicotest
     Public trans As translate
     Public pdf As showdoc
 

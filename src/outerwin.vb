@@ -59,10 +59,6 @@ Public Class outerwin
         PictureBox3.Top = Me.ClientRectangle.Top + MenuStrip1.Height + 10
 
 
-        'THIS NEXT LINE PULLS THE WINDOW BORDER SIZE
-        Dim bordwidth = (Me.Width - Me.ClientSize.Width) / 2
-        Dim menuheight = (Me.Height - Me.ClientSize.Height) - bordwidth
-
         ' Centres PictureBox6 in the client area right of the sidebar. For a client width of 784:
         ' 80 + (784 - 80) / 2 - 410 / 2 = 227.
         PictureBox6.Left = ((PictureBox1.Right) + ((Me.ClientSize.Width - PictureBox1.Width) / 2)) - PictureBox6.Width / 2
@@ -457,8 +453,8 @@ Public Class outerwin
 
         Cursor = Cursors.WaitCursor
         updateflag = 1
-        nicodepfrm = New nicotest
-        With nicodepfrm
+        nicotestfrm = New nicotest
+        With nicotestfrm
             .MdiParent = Me
             .Left = gleftpos
             .width = gwidth
@@ -467,7 +463,7 @@ Public Class outerwin
             formsopen += 1
             showlogo()
             curtimer.Enabled = True
-            openforms(formsopen - 1) = nicodepfrm
+            openforms(formsopen - 1) = nicotestfrm
 
         End With
     End Sub
@@ -479,7 +475,7 @@ Public Class outerwin
             openforms(formsopen) = Nothing
         End If
 
-        nicodepfrm.Dispose()
+        nicotestfrm.Dispose()
 
         showlogo()
 
@@ -570,45 +566,42 @@ Public Class outerwin
     Sub showlang()
 
         'CREATE A DATAADAPTER OBJECT
-        Dim daPostsG04 As New OleDb.OleDbDataAdapter
+        Dim da As New OleDb.OleDbDataAdapter
 
         ' CREATE A DATATABLE ARRAY
-        Dim dtG04 As New DataTable
+        Dim dt As New DataTable
 
         ' CREATE A DATASET OBJECT
-        Dim dsG04 As New DataSet
-
-        ' CREATE A SQL STRING VARIABLE OBJECT
-        Dim aa As String = ""
+        Dim ds As New DataSet
 
         ' CREATE A DATACOMMAND
-        Dim daPostsCommandG04 As New OleDbCommand("select [labelname],[labeltext],[parent1],[parent2],[parent3] from [translation] where [languageid] = " & glanguageid & " and formname = '" & "outerwin" & "' order by [parent1],[parent2],[parent3],[labelname]", dbconn)
+        Dim cmd As New OleDbCommand("select [labelname],[labeltext],[parent1],[parent2],[parent3] from [translation] where [languageid] = " & glanguageid & " and formname = 'outerwin' order by [parent1],[parent2],[parent3],[labelname]", dbconn)
 
         ' SET THE COMMAND TYPE TO TEXT
-        daPostsCommandG04.CommandType = CommandType.Text
+        cmd.CommandType = CommandType.Text
 
         ' SET THE DATAADAPTER SELECT COMMAND TO THE COMMAND STRING
-        daPostsG04.SelectCommand = daPostsCommandG04
+        da.SelectCommand = cmd
 
         ' attempt load of data from OLE DB DATA ADAPTER
         Try
 
-            ' FILL THE DATASET WITH TABLE NAMED POSTS
-            daPostsG04.Fill(dsG04)
+            ' FILL THE DATASET
+            da.Fill(ds)
 
         Catch sqlEx As System.Data.OleDb.OleDbException
             ' USEFUL FOR DEBUGGIN DATABASE PROBLEMS
             MessageBox.Show("An error occured translating the form, the raw error message follows:" & vbCrLf & vbCrLf & sqlEx.Message, "Error")
 
 
-            dsG04.Dispose()
-            dsG04 = Nothing
-            dtG04.Dispose()
-            dtG04 = Nothing
-            daPostsCommandG04.Dispose()
-            daPostsCommandG04 = Nothing
-            daPostsG04.Dispose()
-            daPostsG04 = Nothing
+            ds.Dispose()
+            ds = Nothing
+            dt.Dispose()
+            dt = Nothing
+            cmd.Dispose()
+            cmd = Nothing
+            da.Dispose()
+            da = Nothing
 
             ' On a database error, the menu keeps its current text.
             Exit Sub
@@ -617,31 +610,31 @@ Public Class outerwin
         End Try
 
         ' WHEN SUCCESSFUL GET THE TABLE FROM THE DATASET
-        dtG04 = dsG04.Tables(0)
+        dt = ds.Tables(0)
 
-        Dim mordtrow As DataRow
+        Dim thisrow As DataRow
 
-        For Each mordtrow In dtG04.Rows
+        For Each thisrow In dt.Rows
 
             With MenuStrip1
 
-                If IsDBNull(mordtrow("parent1")) = False Then
+                If IsDBNull(thisrow("parent1")) = False Then
 
-                    Dim cleft As Object
+                    Dim parent1 As Object
 
                     ' Lookup by name searches only that one collection, so items one level deeper,
                     ' such as those under Manual, are not reached. If no item matches, the
                     ' assignment throws inside the Try and the row is skipped.
-                    cleft = .Items.Item("" & mordtrow("parent1") & "")
+                    parent1 = .Items.Item("" & thisrow("parent1") & "")
                     Try
-                        cleft.DropDownItems("" & mordtrow("labelname") & "").Text = mordtrow("labeltext")
+                        parent1.DropDownItems("" & thisrow("labelname") & "").Text = thisrow("labeltext")
                     Catch
                     End Try
 
                 Else
 
                     Try
-                        .Items.Item("" & mordtrow("labelname") & "").text = mordtrow("labeltext")
+                        .Items.Item("" & thisrow("labelname") & "").text = thisrow("labeltext")
                     Catch
                     End Try
                 End If
@@ -650,14 +643,14 @@ Public Class outerwin
 
         Next
 
-        dsG04.Dispose()
-        dsG04 = Nothing
-        dtG04.Dispose()
-        dtG04 = Nothing
-        daPostsCommandG04.Dispose()
-        daPostsCommandG04 = Nothing
-        daPostsG04.Dispose()
-        daPostsG04 = Nothing
+        ds.Dispose()
+        ds = Nothing
+        dt.Dispose()
+        dt = Nothing
+        cmd.Dispose()
+        cmd = Nothing
+        da.Dispose()
+        da = Nothing
 
     End Sub
 
@@ -689,7 +682,7 @@ Public Class outerwin
     ''' <summary>
     ''' Acts once per show*: it restores the default cursor 500 ms after a child opens.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles curtimer.Tick
+    Private Sub curtimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles curtimer.Tick
         Cursor = Cursors.Default
         curtimer.Enabled = False
 
@@ -755,7 +748,7 @@ Public Class outerwin
         pf.Dispose()
 
 
-        Dim a
+        Dim msgtext
 
         ' Patient id 1 is the record both print and clear use for ambient readings. If the first
         ' call does not return 1, savechart runs again below and its result picks the message.
@@ -771,32 +764,32 @@ Public Class outerwin
         Else
             If savechart(1, gdatefrom, gdateto) = 2 Then
 
-                a = getmsg(287)
-                Dim bn
+                msgtext = getmsg(287)
+                Dim msgtitle
 
-                bn = getmsg(148)
+                msgtitle = getmsg(148)
 
                 ' If either translated text is missing, both fall back to English, so the text and
                 ' title stay in one language.
-                If a = "" Or bn = "" Then
-                    a = "No results to be printed"
-                    bn = "No Results"
+                If msgtext = "" Or msgtitle = "" Then
+                    msgtext = "No results to be printed"
+                    msgtitle = "No Results"
                 End If
 
-                MsgBox(a, MsgBoxStyle.Exclamation, bn)
+                MsgBox(msgtext, MsgBoxStyle.Exclamation, msgtitle)
             Else
 
-                a = getmsg(137)
-                Dim bn
+                msgtext = getmsg(137)
+                Dim msgtitle
 
-                bn = getmsg(149)
+                msgtitle = getmsg(149)
 
-                If a = "" Or bn = "" Then
-                    a = "Error saving chart data, please restart ToxCO and try again"
-                    bn = "Error"
+                If msgtext = "" Or msgtitle = "" Then
+                    msgtext = "Error saving chart data, please restart ToxCO and try again"
+                    msgtitle = "Error"
                 End If
 
-                MsgBox(a, MsgBoxStyle.Exclamation, bn)
+                MsgBox(msgtext, MsgBoxStyle.Exclamation, msgtitle)
 
             End If
         End If
@@ -818,84 +811,83 @@ Public Class outerwin
         End Try
 
         'CREATE A DATAADAPTER OBJECT
-        Dim daPostsG04 As New OleDb.OleDbDataAdapter
+        Dim da As New OleDb.OleDbDataAdapter
 
         'DELCARE A DATATABLE OBJECT
-        Dim dtG04 As New DataTable
+        Dim dt As New DataTable
 
         ' CREATE A DATASET OBJECT
-        Dim dsG04 As New DataSet
+        Dim ds As New DataSet
 
         ' CREATE A DATACOMMAND
-        Dim daPostsCommandG04 As New OleDbCommand("SELECT patients.title, patients.surname, patients.firstname, patients.addr1, patients.addr2, patients.addr3, patients.addr4, patients.addr5, patients.postcode, patients.sex, patients.patientno, patients.dob, readings.readingdate, readings.readingid, readings.ppm, readings.cohb, readings.deleted, patients.patientid FROM patients INNER JOIN readings ON patients.patientid = readings.patientid WHERE readings.deleted = 0 And patients.patientid = " & patientid & " and readings.readingdate between #" & Format(CDate(datefrom), "MM\/dd\/yyyy") & " 00:00# and #" & Format(CDate(dateto), "MM\/dd\/yyyy") & " 23:59# ORDER BY readings.readingdate, readings.readingid", dbconn)
+        Dim cmd As New OleDbCommand("SELECT patients.title, patients.surname, patients.firstname, patients.addr1, patients.addr2, patients.addr3, patients.addr4, patients.addr5, patients.postcode, patients.sex, patients.patientno, patients.dob, readings.readingdate, readings.readingid, readings.ppm, readings.cohb, readings.deleted, patients.patientid FROM patients INNER JOIN readings ON patients.patientid = readings.patientid WHERE readings.deleted = 0 And patients.patientid = " & patientid & " and readings.readingdate between #" & Format(CDate(datefrom), "MM\/dd\/yyyy") & " 00:00# and #" & Format(CDate(dateto), "MM\/dd\/yyyy") & " 23:59# ORDER BY readings.readingdate, readings.readingid", dbconn)
 
         ' SET THE COMMAND TYPE TO TEXT
-        daPostsCommandG04.CommandType = CommandType.Text
+        cmd.CommandType = CommandType.Text
 
         ' SET THE DATAADAPTER SELECT COMMAND TO THE COMMAND STRING
-        daPostsG04.SelectCommand = daPostsCommandG04
+        da.SelectCommand = cmd
 
         ' attempt load of data from OLE DB DATA ADAPTER
         Try
 
-            ' FILL THE DATASET WITH TABLE NAMED POSTS
-            daPostsG04.Fill(dsG04)
+            ' FILL THE DATASET
+            da.Fill(ds)
 
         Catch sqlEx As System.Data.OleDb.OleDbException
             Cursor.Current = Cursors.Default
 
-            daPostsCommandG04.Dispose()
-            daPostsCommandG04 = Nothing
-            dsG04.Dispose()
-            dsG04 = Nothing
-            daPostsG04.Dispose()
-            daPostsG04 = Nothing
+            cmd.Dispose()
+            cmd = Nothing
+            ds.Dispose()
+            ds = Nothing
+            da.Dispose()
+            da = Nothing
             Return 3
         Catch Ex As Exception
 
         End Try
 
         ' WHEN SUCCESSFUL GET THE TABLE FROM THE DATASET
-        dtG04 = dsG04.Tables(0)
+        dt = ds.Tables(0)
 
         Dim thisrecord As Integer = -1
 
-        Dim da4 As String = ""
+        Dim ppms As String = ""
 
-        Dim mordtrow As DataRow
-        Dim rdg As String = ""
+        Dim thisrow As DataRow
 
         ' Builds the ppm values in date order, joined by pipes, for example "3|5|12". thisrecord
         ' ends at the row count minus 1, so -1 means no rows.
-        For Each mordtrow In dtG04.Rows
+        For Each thisrow In dt.Rows
             thisrecord += 1
 
-            If da4 <> "" Then
-                da4 = da4 & "|" & mordtrow("ppm")
+            If ppms <> "" Then
+                ppms = ppms & "|" & thisrow("ppm")
             Else
-                da4 = mordtrow("ppm")
+                ppms = thisrow("ppm")
             End If
 
         Next
 
         ' The Y scale uses the patient's highest ppm across all readings not deleted, not only
         ' those in the date range.
-        Dim bb = dmax("ppm", "readings", "patientid = " & patientid & " and deleted = 0")
+        Dim mx = dmax("ppm", "readings", "patientid = " & patientid & " and deleted = 0")
 
 
         'CREATE A GRAPH AND SAVE AS BMP IN APPPATH
 
-        Dim ax1 = -5
-        Dim ax2 = 0
+        Dim ytick = -5
+        Dim ymax = 0
 
         ' The top of the scale is 25, or else the first multiple of 5 at or above the highest
         ' value. For example, 37 gives 40 and 40 stays 40.
-        If bb < 25 Then
-            ax2 = 25
+        If mx < 25 Then
+            ymax = 25
         Else
-            Do While ax1 < bb
-                ax1 += 5
-                ax2 = ax1
+            Do While ytick < mx
+                ytick += 5
+                ymax = ytick
             Loop
         End If
 
@@ -916,7 +908,7 @@ Public Class outerwin
             testgraph.ShowValues = False
             testgraph.YAxisScaleMode = SCALEMODE.LimitEntered
             testgraph.YAxisScaleMinimum = 0
-            testgraph.YAxisScaleMaximum = CLng(ax2)
+            testgraph.YAxisScaleMaximum = ymax
             testgraph.YAxisDividersCount = 5
             testgraph.XAxisScaleMode = SCALEMODE.LimitEntered
             testgraph.XAxisScaleMinimum = 0
@@ -931,13 +923,13 @@ Public Class outerwin
             testgraph.SeriesLineStyle = New Pen() {New Pen(Color.Green, 1), New Pen(Color.Orange, 1), New Pen(Color.Red, 1), New Pen(Color.Blue, 2.5)}
 
             Dim sf As New Super2d3dGraphLibrary.SeriesFactory
-            Dim A As Integer
-            Dim P As Integer
-            For A = 0 To 3
+            Dim i As Integer
+            Dim ivals As Integer
+            For i = 0 To 3
                 sf.NewSerie()
-                For P = 0 To da4.Split("|").Length - 1
+                For ivals = 0 To ppms.Split("|").Length - 1
                     ' CLng rounds each ppm to a whole number, using banker's rounding on .5.
-                    sf.AddPoint(P, CLng(da4.Split("|")(P)))
+                    sf.AddPoint(ivals, CLng(ppms.Split("|")(ivals)))
                 Next
             Next
             sf.ApplyTo(testgraph)
@@ -948,23 +940,23 @@ Public Class outerwin
             ' testgraph stays hidden on the form. It serves only to render this bitmap.
             Me.testgraph.Image.Save(Application.StartupPath & "\chart.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
 
-            daPostsCommandG04.Dispose()
-            daPostsCommandG04 = Nothing
-            dsG04.Dispose()
-            dsG04 = Nothing
-            daPostsG04.Dispose()
-            daPostsG04 = Nothing
+            cmd.Dispose()
+            cmd = Nothing
+            ds.Dispose()
+            ds = Nothing
+            da.Dispose()
+            da = Nothing
 
 
             Return 1
         Else
 
-            daPostsCommandG04.Dispose()
-            daPostsCommandG04 = Nothing
-            dsG04.Dispose()
-            dsG04 = Nothing
-            daPostsG04.Dispose()
-            daPostsG04 = Nothing
+            cmd.Dispose()
+            cmd = Nothing
+            ds.Dispose()
+            ds = Nothing
+            da.Dispose()
+            da = Nothing
 
 
             Return 2
@@ -981,19 +973,19 @@ Public Class outerwin
 
         Dim response As MsgBoxResult
 
-        Dim a As Object = ""
-        Dim b As Object = ""
+        Dim msgtext As Object = ""
+        Dim msgtitle As Object = ""
 
 
-        a = getmsg(285)
-        b = getmsg(286)
+        msgtext = getmsg(285)
+        msgtitle = getmsg(286)
 
-        If a = "" Or b = "" Then
-            a = "Are you sure you want to clear all ambient readings?"
-            b = "Are you sure?"
+        If msgtext = "" Or msgtitle = "" Then
+            msgtext = "Are you sure you want to clear all ambient readings?"
+            msgtitle = "Are you sure?"
         End If
 
-        response = MsgBox(a, MsgBoxStyle.YesNo, b)
+        response = MsgBox(msgtext, MsgBoxStyle.YesNo, msgtitle)
 
         If response = MsgBoxResult.No Then
             Exit Sub
@@ -1001,25 +993,25 @@ Public Class outerwin
 
         ' Readings are marked deleted rather than removed. savechart selects only deleted = 0, so
         ' cleared readings drop out of the printout.
-        Dim davanesc As New OleDbCommand("UPDATE readings set deleted = -1 where patientid = 1", dbconn)
+        Dim tcommand As New OleDbCommand("UPDATE readings set deleted = -1 where patientid = 1", dbconn)
 
 
         Try
-            davanesc.ExecuteNonQuery()
+            tcommand.ExecuteNonQuery()
         Catch
             ' On failure the error message is shown and the command is still disposed below.
-            a = getmsg(150)
-            b = getmsg(149)
+            msgtext = getmsg(150)
+            msgtitle = getmsg(149)
 
-            If a = "" Or b = "" Then
-                a = "Error saving data, please restart ToxCO and try again"
-                b = "Error"
+            If msgtext = "" Or msgtitle = "" Then
+                msgtext = "Error saving data, please restart ToxCO and try again"
+                msgtitle = "Error"
             End If
 
-            MsgBox(a, MsgBoxStyle.Exclamation, b)
+            MsgBox(msgtext, MsgBoxStyle.Exclamation, msgtitle)
         End Try
 
-        davanesc.Dispose()
+        tcommand.Dispose()
 
     End Sub
 

@@ -54,7 +54,7 @@ Public Class QuestionnaireTests
         ' The route Close takes too (hidenicotest), reached here through closeforms: the MDI parent
         ' is never shown in a test, so the screen's own buttons cannot be clicked.
         closeforms()
-        Assert.True(nicodepfrm.IsDisposed)
+        Assert.True(nicotestfrm.IsDisposed)
         Assert.Equal(0, formsopen)
     End Sub
 
