@@ -18,12 +18,9 @@ Public Class sync
     ''' This is 1 while a probe waits for its reply, and DataReceived only forwards data then.
     ''' </summary>
     Dim doit As Integer = 0
-    Dim devicechecked As Boolean = False
     Dim syncopen As Boolean = False
     Dim gapppos As String
-    Dim devicesel As String = ""
     Dim tempread As New DataTable
-    Dim daycol As New DataColumn
     Public scb As ComboBox
 
     Delegate Sub myDelegate()
@@ -749,8 +746,6 @@ commerr:
 
         Dim tempdatar As DataRow
 
-        Dim cntrlstr As String = ""
-
         Try
             daptr.Fill(popdata)
         Catch erx As OleDb.OleDbException
@@ -829,17 +824,17 @@ commerr:
         Else
 
             ' The first three characters of the port name are dropped, so "COM3" becomes "3".
-            Dim tempstr = Mid(Me.commport, 4)
-            Dim myobj As New WCSC.Commdrv.CdrvLibNet
+            Dim portnum = Mid(Me.commport, 4)
+            Dim driver As New WCSC.Commdrv.CdrvLibNet
 
-            myobj.SetBaud(115200)
-            Dim err = myobj.OpenComPort(tempstr, 1024, 1024)
-            If err = WCSC.Commdrv.CdrvLibNet.CommStatus.Success Then
-                If myobj.PutString("r" & vbCrLf) = 0 Then
+            driver.SetBaud(115200)
+            Dim result = driver.OpenComPort(portnum, 1024, 1024)
+            If result = WCSC.Commdrv.CdrvLibNet.CommStatus.Success Then
+                If driver.PutString("r" & vbCrLf) = WCSC.Commdrv.CdrvLibNet.CommStatus.Success Then
                     ' This gives the device a second after the "r" request before the transfer
                     ' starts.
                     Threading.Thread.Sleep(1000)
-                    Dim outstr = myobj.GetString()
+                    driver.GetString()
                     Try
                         ' The previous download is removed so a failed transfer cannot be
                         ' processed as new data, and a missing file is ignored.
@@ -847,17 +842,17 @@ commerr:
                     Catch
                     End Try
 
-                    Dim syncret = myobj.ReceiveFiles(WCSC.Commdrv.CdrvLibNet.FileXferProt.XModem, Application.StartupPath & "\toxcodown.txt", False)
-                    If syncret = WCSC.Commdrv.CdrvLibNet.CommStatus.Success Then
+                    Dim received = driver.ReceiveFiles(WCSC.Commdrv.CdrvLibNet.FileXferProt.XModem, Application.StartupPath & "\toxcodown.txt", False)
+                    If received = WCSC.Commdrv.CdrvLibNet.CommStatus.Success Then
                         retval = True
                     Else
                         retval = False
                     End If
                     Try
-                        myobj.FlushTransmitBuffer()
-                        myobj.FlushReceiveBuffer()
-                        myobj.Abort()
-                        myobj.CloseComPort()
+                        driver.FlushTransmitBuffer()
+                        driver.FlushReceiveBuffer()
+                        driver.Abort()
+                        driver.CloseComPort()
                     Catch
                         retval = False
                     End Try

@@ -8,7 +8,7 @@ Partial Public Class validate
     ''' </summary>
     Public Function checkver(ByVal comm) As Boolean
         If IsNothing(comm) Or comm = "" Then
-            Return CBool(0)
+            Return False
         End If
         ' Drops the first three characters, so "COM3" gives port 3.
         Dim portnum = Mid(comm, 4)
@@ -24,7 +24,7 @@ Partial Public Class validate
                 ' Waits a second for the reply to "r", then reads it off the port before the
                 ' transfer.
                 Threading.Thread.Sleep(1000)
-                Dim init = driver.GetString()
+                driver.GetString()
                 Try
                     ' Deletes the last file first; a missing file raises, which is ignored.
                     Kill(gapppos & "\microdown.txt")
@@ -32,22 +32,22 @@ Partial Public Class validate
                 End Try
 
 
-                Dim result3 = driver.ReceiveFiles(CdrvLibNet.FileXferProt.XFERPROT_XMODEM, gapppos & "\microdown.txt", False)
+                Dim received = driver.ReceiveFiles(CdrvLibNet.FileXferProt.XFERPROT_XMODEM, gapppos & "\microdown.txt", False)
 
-                If result3 = CdrvLibNet.CommStatus.COMMSTAT_SUCCESS Then
-                    Dim fo As Byte() = My.Computer.FileSystem.ReadAllBytes(gapppos & "\microdown.txt")
+                If received = CdrvLibNet.CommStatus.COMMSTAT_SUCCESS Then
+                    Dim filedata As Byte() = My.Computer.FileSystem.ReadAllBytes(gapppos & "\microdown.txt")
                     ' Byte 1022 is the 1023rd byte, so shorter files fail.
-                    If fo.Length > 1022 Then
-                        If fo(1022) = 1 Then
-                            checkver = CBool(1)
+                    If filedata.Length > 1022 Then
+                        If filedata(1022) = 1 Then
+                            checkver = True
                         Else
-                            checkver = CBool(0)
+                            checkver = False
                         End If
                     Else
-                        checkver = CBool(0)
+                        checkver = False
                     End If
                 Else
-                    checkver = CBool(0)
+                    checkver = False
                 End If
                 Try
                     driver.FlushTransmitBuffer()
@@ -55,14 +55,14 @@ Partial Public Class validate
                     driver.Abort()
                     driver.CloseComPort()
                 Catch
-                    checkver = CBool(0)
+                    checkver = False
                 End Try
 
             Else
-                Return CBool(0)
+                Return False
             End If
         Else
-            Return CBool(0)
+            Return False
         End If
 
     End Function
