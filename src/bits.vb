@@ -276,7 +276,6 @@ failed:
 
         Dim dbadapter As New OleDb.OleDbDataAdapter
         Dim dbtable As New DataTable
-        Dim rettable As New DataTable
 
         dbadapter.SelectCommand = dbcommand
         cont.DataSource = Nothing
@@ -303,8 +302,6 @@ failed:
         dbadapter = Nothing
         dbtable.Dispose()
         dbtable = Nothing
-        rettable.Dispose()
-        rettable = Nothing
         Return True
 
     End Function
@@ -1061,9 +1058,6 @@ noport:
                                                 " ORDER BY readings.readingdate, readings.readingid", dbconn)
 
         dbcommand.CommandType = CommandType.Text
-        Dim ky, ok As String
-        ky = ""
-        ok = ""
         Dim i As Integer
         Dim dbadapter As New OleDb.OleDbDataAdapter
         Dim dbtable As New DataTable
@@ -1104,8 +1098,6 @@ openexcel:
         On Error GoTo 0
 
         Dim row As Integer = 0
-        Dim col As Integer = 0
-        Dim cell As String = ""
 
         Dim xlc As Object
         dbread = dbtable.Rows(0)

@@ -3,7 +3,6 @@ Module printbits
     ''' toppos is the current y position. It is module-level so that addpage can reset it for the
     ''' row loop in printresults.
     ''' </summary>
-    Dim pno As Integer = 0
     Dim toppos As Integer = 0
     ''' <summary>
     ''' Writes gapppos\rep_&lt;patientid&gt;.pdf. printtype 1 lists all non-deleted readings with
@@ -163,12 +162,11 @@ Module printbits
                 If dlookup("postcode", "siteinfo") <> "" Then .PDFPAGE_UnicodeTextBox(316, 114 + upto, 450, 130 + upto, dlookup("postcode", "siteinfo"), PDFCreatorPilot3Lib.TxHorJust.txLeft, PDFCreatorPilot3Lib.TxVertJust.txCenter)
                 If dlookup("faxno", "siteinfo") <> "" Then .PDFPAGE_UnicodeTextBox(450, 114 + upto, 550, 130 + upto, getmsg(78) & " " & dlookup("faxno", "siteinfo"), PDFCreatorPilot3Lib.TxHorJust.txRight, PDFCreatorPilot3Lib.TxVertJust.txCenter)
             End If
-            ' 160 - 58 = 102, and the step below adds ky + 14, so the table starts at 166 + upto.
+            ' 160 - 58 = 102, and the step below adds 50 + 14, so the table starts at 166 + upto.
             ' With no logo that is y = 166.
             toppos = 160 + upto - 58
-            Dim ky As Object = 50
             .PDFPAGE_SetActiveFont(fontname, True, False, False, False, 10, PDFCreatorPilot3Lib.TxFontCharset.charsetDEFAULT_CHARSET)
-            toppos = toppos + ky + 14
+            toppos = toppos + 50 + 14
             ' When g_tr is off, no table is drawn and the chart starts at the table's top
             ' position.
             If g_tr = True Then
@@ -249,7 +247,7 @@ Module printbits
                     ' row are never grey.
                     .PDFPAGE_SetRGBColor(0, 0, 0)
                     .PDFPAGE_SetActiveFont(fontname, False, False, False, False, 10, PDFCreatorPilot3Lib.TxFontCharset.charsetDEFAULT_CHARSET)
-                    .PDFPAGE_UnicodeTextBox(44, toppos + 2, 94, toppos + tp, CStr(r), PDFCreatorPilot3Lib.TxHorJust.txLeft, PDFCreatorPilot3Lib.TxVertJust.txTop)
+                    .PDFPAGE_UnicodeTextBox(44, toppos + 2, 94, toppos + tp, r, PDFCreatorPilot3Lib.TxHorJust.txLeft, PDFCreatorPilot3Lib.TxVertJust.txTop)
                     If Not IsDBNull(dr("readingdate")) Then .PDFPAGE_UnicodeTextBox(94, toppos + 2, 254, toppos + tp, dr("readingdate"), PDFCreatorPilot3Lib.TxHorJust.txLeft, PDFCreatorPilot3Lib.TxVertJust.txTop)
                     If Not IsDBNull(dr("ppm")) Then .PDFPAGE_UnicodeTextBox(258, toppos + 2, 318, toppos + tp, dr("ppm"), PDFCreatorPilot3Lib.TxHorJust.txLeft, PDFCreatorPilot3Lib.TxVertJust.txTop)
                     If Not IsDBNull(dr("cohb")) Then .PDFPAGE_UnicodeTextBox(322, toppos + 2, 382, toppos + tp, dr("cohb"), PDFCreatorPilot3Lib.TxHorJust.txLeft, PDFCreatorPilot3Lib.TxVertJust.txTop)
@@ -276,7 +274,7 @@ Module printbits
                     If printtype = 1 Then
                         .PDFPAGE_SetLineWidth(1)
                         .PDFPAGE_MoveTo(484, toppos)
-                        .PDFPAGE_LineTo(484, toppos + 16)
+                        .PDFPAGE_LineTo(484, toppos + tp)
                         .PDFPAGE_Stroke()
                         If Not IsDBNull(dr("testtype")) Then
                             ' testtype 1 shows one label, any other value shows the other, and a
@@ -351,7 +349,6 @@ Module printbits
             .NewPage()
             ' Makes the newly added page the one that later drawing calls go to.
             .SetCurrentPage(pdf.PageCount)
-            pno = pno + 1
             toppos = 42
             If whereat = "results" Then
                 ' The same header row as on the first page, so the columns line up with the rows.
