@@ -72,23 +72,23 @@ Public Class addpatient
 
             ' OLE DB placeholders are positional and the names are ignored, so the Add calls must
             ' follow the column order of the INSERT.
-            Dim r As New OleDb.OleDbCommand(sql, dbconn)
-            r.Parameters.Add("@title", OleDb.OleDbType.VarWChar).Value = textparam(title.Text)
-            r.Parameters.Add("@surname", OleDb.OleDbType.VarWChar).Value = textparam(surname.Text)
-            r.Parameters.Add("@firstname", OleDb.OleDbType.VarWChar).Value = textparam(firstname.Text)
-            r.Parameters.Add("@addr1", OleDb.OleDbType.VarWChar).Value = textparam(addr1.Text)
-            r.Parameters.Add("@addr2", OleDb.OleDbType.VarWChar).Value = textparam(addr2.Text)
-            r.Parameters.Add("@addr3", OleDb.OleDbType.VarWChar).Value = textparam(addr3.Text)
-            r.Parameters.Add("@addr4", OleDb.OleDbType.VarWChar).Value = textparam(addr4.Text)
-            r.Parameters.Add("@addr5", OleDb.OleDbType.VarWChar).Value = textparam(addr5.Text)
-            r.Parameters.Add("@postcode", OleDb.OleDbType.VarWChar).Value = textparam(postcode.Text)
-            r.Parameters.Add("@sex", OleDb.OleDbType.VarWChar).Value = textparam(sex.SelectedItem)
+            Dim tcommand As New OleDb.OleDbCommand(sql, dbconn)
+            tcommand.Parameters.Add("@title", OleDb.OleDbType.VarWChar).Value = textparam(title.Text)
+            tcommand.Parameters.Add("@surname", OleDb.OleDbType.VarWChar).Value = textparam(surname.Text)
+            tcommand.Parameters.Add("@firstname", OleDb.OleDbType.VarWChar).Value = textparam(firstname.Text)
+            tcommand.Parameters.Add("@addr1", OleDb.OleDbType.VarWChar).Value = textparam(addr1.Text)
+            tcommand.Parameters.Add("@addr2", OleDb.OleDbType.VarWChar).Value = textparam(addr2.Text)
+            tcommand.Parameters.Add("@addr3", OleDb.OleDbType.VarWChar).Value = textparam(addr3.Text)
+            tcommand.Parameters.Add("@addr4", OleDb.OleDbType.VarWChar).Value = textparam(addr4.Text)
+            tcommand.Parameters.Add("@addr5", OleDb.OleDbType.VarWChar).Value = textparam(addr5.Text)
+            tcommand.Parameters.Add("@postcode", OleDb.OleDbType.VarWChar).Value = textparam(postcode.Text)
+            tcommand.Parameters.Add("@sex", OleDb.OleDbType.VarWChar).Value = textparam(sex.SelectedItem)
             ' The time of day is dropped; only the date is stored.
-            r.Parameters.Add("@dob", OleDb.OleDbType.Date).Value = dob.Value.Date
-            r.Parameters.Add("@patientno", OleDb.OleDbType.VarWChar).Value = textparam(patientno.Text)
+            tcommand.Parameters.Add("@dob", OleDb.OleDbType.Date).Value = dob.Value.Date
+            tcommand.Parameters.Add("@patientno", OleDb.OleDbType.VarWChar).Value = textparam(patientno.Text)
 
             Try
-                r.ExecuteNonQuery()
+                tcommand.ExecuteNonQuery()
             Catch
                 msg = getmsg(150)
                 msgtitle = getmsg(149)
@@ -97,10 +97,10 @@ Public Class addpatient
                     msgtitle = "Error"
                 End If
                 MsgBox(msg, vbExclamation, msgtitle)
-                r.Dispose()
+                tcommand.Dispose()
                 Return False
             End Try
-            r.Dispose()
+            tcommand.Dispose()
 
             ' The new record's number is read as the largest patientid in patients after the
             ' insert.

@@ -1,15 +1,15 @@
 Imports System.IO
 Public Class showdoc
     Public pdfdoc As Integer
-    Private s As FileStream
+    Private docstream As FileStream
     Dim sc = 1
     Private Sub showdoc_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim prn As String
 
-        ' The stream stays open in s for the life of the form. Only Button3_Click or autoclose
+        ' The stream stays open in docstream for the life of the form. Only Button3_Click or autoclose
         ' closes it.
-        s = New System.IO.FileStream(gdoc, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-        PdfDocument1.Load(s)
+        docstream = New System.IO.FileStream(gdoc, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+        PdfDocument1.Load(docstream)
         pdfdoc = 1
         ' PageNumber counts from zero, so 1 is added for display.
         pagenolab.Text = getmsg(192) & " " & pdf.PageNumber + 1 & " " & getmsg(193) & " " & PdfDocument1.Pages.Count
@@ -113,23 +113,23 @@ Public Class showdoc
     ''' The same steps appear in autoclose, so keep the two in step.
     ''' </summary>
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
-        s.Close()
+        docstream.Close()
         PdfDocument1.FilePath = Nothing
         PdfDocument1.Dispose()
         pdf.Document.Dispose()
         pdf.Dispose()
-        s.Dispose()
+        docstream.Dispose()
         gdoc = Nothing
         outerwin.hidepdf()
     End Sub
 
     Public Function autoclose() As Boolean
-        s.Close()
+        docstream.Close()
         PdfDocument1.FilePath = Nothing
         PdfDocument1.Dispose()
         pdf.Document.Dispose()
         pdf.Dispose()
-        s.Dispose()
+        docstream.Dispose()
         gdoc = Nothing
         outerwin.hidepdf()
         Return True

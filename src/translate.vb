@@ -134,7 +134,7 @@ ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles TabControl1.DrawItem
     ''' <summary>
     ''' Remembers the selection on entry so a refused change can be put back.
     ''' </summary>
-    Private Sub lang_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles lang.Enter
+    Private Sub lang_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lang.Enter
         oldlang = lang.SelectedIndex
     End Sub
 
