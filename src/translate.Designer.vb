@@ -4024,22 +4024,9 @@ Partial Class translate
     Friend WithEvents t122 As System.Windows.Forms.TextBox
     Friend WithEvents Label145 As System.Windows.Forms.Label
     Friend WithEvents t121 As System.Windows.Forms.TextBox
-    ''' <summary>
-    ''' A Windows Forms Timer raises Tick on the UI thread, so its handler may touch these controls
-    ''' directly. It does nothing until Enabled is set to True or Start is called, and a
-    ''' long-running Tick handler blocks the form while it runs.
-    ''' </summary>
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents Button3 As System.Windows.Forms.Button
-    ''' <summary>
-    ''' A TextBox Text property is always a String, and it is empty when nothing has been typed, so
-    ''' any code that reads newlang must handle the empty case itself.
-    ''' </summary>
     Friend WithEvents newlang As System.Windows.Forms.TextBox
-    ''' <summary>
-    ''' languageid is a TextBox as well, so its value arrives as text. Turning it into a number
-    ''' needs an explicit conversion that can fail on input that is empty or not numeric.
-    ''' </summary>
     Friend WithEvents languageid As System.Windows.Forms.TextBox
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents Label148 As System.Windows.Forms.Label
@@ -4050,11 +4037,6 @@ Partial Class translate
     Friend WithEvents t124 As System.Windows.Forms.TextBox
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents t127 As System.Windows.Forms.TextBox
-    ''' <summary>
-    ''' HelpProvider attaches help strings or help-file topics to controls through extender
-    ''' properties set per control. Declaring the field alone shows nothing until those properties
-    ''' are set.
-    ''' </summary>
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
     Friend WithEvents TabPage13 As System.Windows.Forms.TabPage
     Friend WithEvents Label159 As System.Windows.Forms.Label

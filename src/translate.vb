@@ -3,13 +3,11 @@ Partial Public Class translate
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Dim at class level makes this field Private to translate. As an Integer it holds 0 until it
-    ''' is first assigned, so any read before that sees 0.
+    ''' The language combo's index when it was entered, put back when a change is refused.
     ''' </summary>
     Dim oldlang As Integer
     ''' <summary>
-    ''' Also Private to translate and 0 until assigned. Unlike the form's controls, it is not
-    ''' WithEvents, so no event bindings depend on it.
+    ''' 1 while code sets the combo (a refused change put back, the list refilled), so no prompt.
     ''' </summary>
     Dim ignoreme As Integer
 
@@ -342,16 +340,10 @@ ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles TabControl1.DrawItem
     End Function
 
     ''' <summary>
-    ''' Each time the timer is enabled, this runs once and then switches the timer off, so the timer
-    ''' acts as a one-shot delay. Windows Forms timers tick on the UI thread, so this handler can
-    ''' touch form state directly.
+    ''' Runs once after load: removes the freeze picture, then stops its timer.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        ' When glob.ff is Nothing the call is skipped and only the timer is stopped. If Unfreeze
-        ' raises an exception, the next line is not reached and the timer stays enabled.
         If Not IsNothing(glob.ff) Then glob.ff.Unfreeze(False)
-        ' Setting Enabled to False here stops any further ticks. Setting it back to True elsewhere
-        ' starts the full interval again rather than resuming a partial one.
         Timer1.Enabled = False
     End Sub
 
