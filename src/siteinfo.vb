@@ -32,13 +32,13 @@ Public Class siteinfo
         Try
             tcommand.ExecuteNonQuery()
         Catch
-            Dim a = getmsg(150)
-            Dim b = getmsg(149)
-            If a = "" Or b = "" Then
-                a = "Error saving data, please restart ToxCO and try again"
-                b = "Error"
+            Dim msgtext = getmsg(150)
+            Dim msgtitle = getmsg(149)
+            If msgtext = "" Or msgtitle = "" Then
+                msgtext = "Error saving data, please restart ToxCO and try again"
+                msgtitle = "Error"
             End If
-            MsgBox(a, MsgBoxStyle.Exclamation, b)
+            MsgBox(msgtext, MsgBoxStyle.Exclamation, msgtitle)
             tcommand.Dispose()
             Exit Sub
         End Try
