@@ -41,7 +41,7 @@ Module dataconnect
     ''' or a failed write returns False.
     ''' </summary>
     Public Function finddata() As Boolean
-        MsgBox("Unable to connect to data, please locate the file 'toxToxCO.txd' using the next screen", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Unable to connect to data")
+        MsgBox("Unable to connect to data, please locate the file 'ToxCOdata.txd' using the next screen", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Unable to connect to data")
         Dim fd As OpenFileDialog = New OpenFileDialog()
 
         Dim strFileName As String
@@ -161,8 +161,8 @@ ErrHand:
     ''' otherwise.
     ''' </summary>
     Public Function trydefault() As String
-        If saveloc(glob.gapppos & "\toxToxCO.txd", 1) = True Then
-            Return glob.gapppos & "\toxToxCO.txd"
+        If saveloc(glob.gapppos & "\ToxCOdata.txd", 1) = True Then
+            Return glob.gapppos & "\ToxCOdata.txd"
         Else
             Return ""
         End If
